@@ -1,0 +1,68 @@
+Imports System.Net
+Imports System.IO
+
+Module modVersion
+    Private sMsg As String = ""
+    Private iResponse As Integer = 0
+    Friend Function CheckForUpdate() As Boolean
+
+        Dim updateLink As String = GetUpdateLink()
+        Dim iThisVer As Integer = 0
+        Dim sFileName As String = gsSystemPath & "/version.txt"
+
+        Try
+            Dim myRequest As HttpWebRequest
+
+            myRequest = WebRequest.Create(updateLink.ToString)
+            Dim myResponse As HttpWebResponse = myRequest.GetResponse
+            Dim myStream As Stream = myResponse.GetResponseStream
+            ' The buffer holds 100001 bytes. Anything past that is not read.
+            Dim data(100000) As Byte
+            Dim bytesToRead As Integer = data.Length
+            Dim totalBytesRead As Integer = 0
+            Do While bytesToRead > 0
+                Dim bytesRead As Integer = myStream.Read(data, totalBytesRead, bytesToRead)
+                If bytesRead = 0 Then
+                    Exit Do
+                End If
+                totalBytesRead += bytesRead
+                bytesToRead -= bytesRead
+            Loop
+            Dim myFileStream As New FileStream(sFileName, FileMode.OpenOrCreate, FileAccess.Write)
+            myFileStream.Write(data, 0, totalBytesRead)
+            myStream.Close()
+            myFileStream.Close()
+
+            Dim objReader As New StreamReader(sFileName)
+            Dim iLatestversion As Integer = CInt(objReader.ReadToEnd.Replace(".", "").Substring(0, 4))
+            objReader.Close()
+
+            iThisVer = CInt(Application.ProductVersion.Replace(".", ""))
+            If iLatestversion > iThisVer Then
+
+                Return True
+
+            Else
+
+                Return False
+
+            End If
+
+        Catch ex As Exception
+            ' Only a name-resolution failure is shown to the user. Every exception makes the
+            ' function return False.
+            sMsg = "The remote name could not be resolved"
+            If InstrCount(ex.ToString, sMsg) > 0 Then
+                sMsg = "This program requires an active internet connection. An active internet connection could not be found."
+                iResponse = CustomBox(sMsg, 1)
+
+            Else
+                Call GeneralErrorNoDialog(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
+
+            End If
+
+        End Try
+
+    End Function
+
+End Module
