@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 Partial Module PetClothing
-    Private LegLength3 As Double
 
 
     ''' <summary>

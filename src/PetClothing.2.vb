@@ -1,11 +1,4 @@
 Partial Module PetClothing
-    Dim LegLength1 As Double
-    Dim LegLength2 As Double
-    Dim NeckLength As Double
-    Dim CollarLength As Double
-    Dim Neck As Double
-    Dim FinLength As Double
-    Dim dDartWidth As Double
 
     Friend Sub TShirt()
         ' Ease grows with size: BodyCir 32 gives CirEase 2 and LegEase 3; NeckCir 16 gives

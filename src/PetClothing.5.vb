@@ -192,9 +192,9 @@ Partial Module PetClothing
         Call DrawText(dpP0, 143)
         ' Seams are added only for a positive allowance, and before pieces are separated. The
         ' skirt layer 104 gets no separation offset.
-        If udtSetting.SeamAll > 0 Then Call AddSeams(100, colUFront)
-        If udtSetting.SeamAll > 0 Then Call AddSeams(104, colUBack)
-        If udtSetting.SeamAll > 0 Then Call AddSeams(143, colStraps)
+        If udtSetting.SeamAll > 0 Then Call AddSeams(100, colUFront, False)
+        If udtSetting.SeamAll > 0 Then Call AddSeams(104, colUBack, False)
+        If udtSetting.SeamAll > 0 Then Call AddSeams(143, colStraps, False)
         dpP0.X = 5
         dpP0.Y = 3
         Call SeparatePieces(100, dpP0)
@@ -567,10 +567,10 @@ Partial Module PetClothing
         Call DrawText(dpP0, 102)
 
         ' Seams come before separation here too. Layer 100 gets no offset.
-        If udtSetting.SeamAll > 0 Then Call AddSeams(100, colUFront)
+        If udtSetting.SeamAll > 0 Then Call AddSeams(100, colUFront, False)
         If udtSetting.SeamAll > 0 Then Call AddSeams(101, colUCFront, True)
-        If udtSetting.SeamAll > 0 Then Call AddSeams(104, colUBack)
-        If udtSetting.SeamAll > 0 Then Call AddSeams(102, colUSFront)
+        If udtSetting.SeamAll > 0 Then Call AddSeams(104, colUBack, False)
+        If udtSetting.SeamAll > 0 Then Call AddSeams(102, colUSFront, False)
 
         dpP0.X = 0
         dpP0.Y = -4

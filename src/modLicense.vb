@@ -94,5 +94,72 @@ Module modLicense
 
     End Sub
 
+    ''' <summary>
+    ''' Set by GetCurrentLicenseStatus when the licence server accepts the record for this computer.
+    ''' </summary>
+    Private bServerAccepted As Boolean = False
+
+    ''' <summary>
+    ''' The licence file, relative to gsSystemPath: a database holding the Licenses record.
+    ''' </summary>
+    Friend Function GetINIFile() As String
+        Return udtGlobal.Program & ".ini"
+    End Function
+
+    ''' <summary>
+    ''' The licence file's database password and its code value. This build's licence file carries
+    ''' no password, so both are empty.
+    ''' </summary>
+    Friend Sub GetCodes(ByRef sPassword As String, ByRef iValue As Integer)
+        sPassword = ""
+        iValue = 0
+    End Sub
+
+    ''' <summary>
+    ''' A number for this computer, from its name, shown on the activation screen.
+    ''' </summary>
+    Friend Function GetComputerID() As Integer
+        Dim lID As Long = 0
+        For Each c As Char In Environment.MachineName.ToUpperInvariant
+            lID = (lID * 31 + AscW(c)) Mod 99999989
+        Next
+        Return CInt(lID)
+    End Function
+
+    ''' <summary>
+    ''' Reads the licence ID and password from the Licenses table of the licence file.
+    ''' </summary>
+    Friend Sub GetLicenseID()
+        Dim oConn As New SqlServerCe.SqlCeConnection("Data Source=" & gsSystemPath & "" & GetINIFile())
+        Dim dt As New DataTable
+        Try
+            udtGlobal.ComputerID = GetComputerID()
+            Dim oAdapter As New SqlServerCe.SqlCeDataAdapter("SELECT * FROM Licenses", oConn)
+            oAdapter.Fill(dt)
+            If dt.Rows.Count > 0 Then
+                udtGlobal.LicenseID = CInt(dt.Rows(0)("LicenseID"))
+                udtGlobal.LicensePW = CStr(dt.Rows(0)("Password"))
+            End If
+        Catch ex As Exception
+            GeneralErrorNoDialog(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
+        Finally
+            oConn.Dispose()
+            dt.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Asks the licence server whether the record read by GetLicenseID is valid for this computer.
+    ''' </summary>
+    Friend Sub GetCurrentLicenseStatus()
+        bServerAccepted = LicenseServer.LicenseClient.Verify(udtGlobal.LicenseID, udtGlobal.LicensePW, udtGlobal.ComputerID)
+    End Sub
+
+    ''' <summary>
+    ''' True only for a complete licence record that the licence server accepted.
+    ''' </summary>
+    Friend Function LoadLicenseRecord() As Boolean
+        Return udtGlobal.LicenseID <> 0 And udtGlobal.LicensePW <> "" And bServerAccepted
+    End Function
 
 End Module

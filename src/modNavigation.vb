@@ -33,7 +33,7 @@ Module modNavigation
                         ' If the style picture is open elsewhere, the save is skipped and the
                         ' guide sheet is shown with the existing file.
                         If Not FileInUse(sStyleImage) Then
-                            frmDesigner.CADAll.SaveBitmap(sStyleImage, lLeft, lTop)
+                            frmDesigner.CAD2.SaveBitmap(sStyleImage, lLeft, lTop)
                         End If
                     End If
                     frmDesigner.Hide()

@@ -65,4 +65,26 @@ Module modVersion
 
     End Function
 
+    ''' <summary>
+    ''' The web links all lie in the folder named by the UpdateSite setting.
+    ''' </summary>
+    Friend Function GetUpdateLink() As String
+        Return My.Settings.UpdateSite & "version.txt"
+    End Function
+
+    Friend Function GetDownloadLink() As String
+        Return My.Settings.UpdateSite & "download.htm"
+    End Function
+
+    Friend Function GetReleaseNotesLink() As String
+        Return My.Settings.UpdateSite & "releasenotes.htm"
+    End Function
+
+    ''' <summary>
+    ''' The licence agreement ships in the Help folder.
+    ''' </summary>
+    Friend Function GetEULALink() As String
+        Return gsSystemPath & "\Help\EULA.htm"
+    End Function
+
 End Module
