@@ -12,7 +12,7 @@ Public Class frmMain
             GetCurrentCulture()
             GetNumberDecimalSeparator()
 
-            udtGlobal.Program = "ObveBex"
+            udtGlobal.Program = "WTPets"
             udtGlobal.ProgramTitle = "ObveBex"
             udtGlobal.LastUpdate = File.GetLastWriteTime(Application.ExecutablePath).ToShortDateString
             gsChartsData = "Data Source=" & gsSystemPath & "\Databases\" & udtGlobal.Program & "Charts.sdf"

@@ -1,0 +1,21 @@
+' Stand-in for System.Data.SqlServerCe.SqlCeEngine (SQL Server Compact), beside the SQLite
+' (Mono.Data.Sqlite) hand-on of the other SqlCe classes.
+Namespace System.Data.SqlServerCe
+
+    Public Class SqlCeEngine
+
+        Private ReadOnly msConnectionString As String
+
+        Public Sub New(connectionString As String)
+            msConnectionString = connectionString
+        End Sub
+
+        ' SQL Server Compact upgrades a file made by an older version of itself. The files here
+        ' are SQLite files, which any SQLite version opens as they are: there is nothing to
+        ' upgrade, so this does nothing (and the stand-in never raises the error that leads here).
+        Public Sub Upgrade(destConnectionString As String)
+        End Sub
+
+    End Class
+
+End Namespace
