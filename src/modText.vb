@@ -17,7 +17,7 @@ Module modText
 
     ''' <summary>
     ''' Writes sText at pt with the angle (degrees) and height (inches) given, on the current layer,
-    ''' coloured colMarking.
+    ''' coloured colMarking. A height of 0 (settings not loaded) uses the default 0.2.
     ''' </summary>
     Friend Sub AddText(pt As Point2d, sText As String, dAngle As Double, dHeight As Double)
         Try
@@ -25,6 +25,8 @@ Module modText
             gActiveCAD.SetTextAngle(-1, dAngle)
             gActiveCAD.SetTextHeight(-1, dHeight)
             Call AddTextBP(pt, sText)
+            ' Back to level, so a later AddTextBP elsewhere is not written at this angle.
+            gActiveCAD.SetTextAngle(-1, 0)
         Catch ex As Exception
             Call GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name(), ex)
         End Try
