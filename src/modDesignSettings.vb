@@ -417,7 +417,7 @@ Module modDesignSettings
             ' not short-circuit, so both tests always run.
             If IO.File.Exists(gsStylePic) And giFormFlag <> 1 Then
                 'load picture
-                Dim bmpImage1 As New Bitmap(gsStylePic)    'style picture
+                Dim bmpImage1 As Bitmap = LoadImageFile(gsStylePic)    'style picture
 
                 sBodyText = sBodyText + "<tr>" & vbNewLine
                 sBodyText = sBodyText + "<td colspan=""2"">" & vbNewLine
@@ -442,7 +442,7 @@ Module modDesignSettings
 
             If IO.File.Exists(FILE_NAME1) Then
                 'load picture
-                Dim bmpImage As New Bitmap(FILE_NAME1)    'pet picture
+                Dim bmpImage As Bitmap = LoadImageFile(FILE_NAME1)    'pet picture
 
                 sBodyText = sBodyText + "<tr>" & vbNewLine
                 sBodyText = sBodyText + "<td>" & vbNewLine

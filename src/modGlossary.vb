@@ -1871,7 +1871,7 @@ Module modGlossary
             ' The bitmap is opened only to read the pixel width and height written into the img
             ' tag. A file that exists but is not a readable image makes this constructor throw.
             ' Nothing in this method catches that.
-            Dim bmpInfo As Bitmap = New Bitmap(sImageName)
+            Dim bmpInfo As Bitmap = LoadImageFile(sImageName)
             sBodyText += "<td align=" & Chr(34) & "center" & Chr(34) & " colspan=" & Chr(34) & "3" & Chr(34) & ">" & vbCrLf
             ' The src is the path exactly as given, not a path relative to the page. For the
             ' browser to find the picture, gsGlossaryPath must form a usable URL from where the
@@ -1898,7 +1898,7 @@ Module modGlossary
         If System.IO.File.Exists(sImageName) Then
             ' The bitmap is opened only to read the pixel size for the img tag. A file that exists
             ' but cannot be decoded as an image makes this throw.
-            Dim bmpInfo As Bitmap = New Bitmap(sImageName)
+            Dim bmpInfo As Bitmap = LoadImageFile(sImageName)
             ' Centred with the div align attribute rather than a table cell. That lets this helper
             ' be called mid-entry, between a definition and its steps, without opening a table
             ' row. The src is the path as given, with the same fixed alt text as the table

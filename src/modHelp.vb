@@ -1494,7 +1494,7 @@ Module modHelp
     ''' </summary>
     Friend Sub PlacePrintHelpImageBelow(sImageName As String, sCaption As String)
         If System.IO.File.Exists(sImageName) Then
-            Dim HelpImage As New Bitmap(sImageName)
+            Dim HelpImage As Bitmap = LoadImageFile(sImageName)
 
             sBodyText += "<tr>" & vbCrLf
             sBodyText += "<td>" & vbCrLf
@@ -1653,7 +1653,7 @@ Module modHelp
     ''' </summary>
     Friend Sub PlaceHelpImageBelow(sImageName As String, sCaption As String)
         If System.IO.File.Exists(sImageName) Then
-            Dim HelpImage As New Bitmap(sImageName)
+            Dim HelpImage As Bitmap = LoadImageFile(sImageName)
 
             sBodyText += "<tr>" & vbCrLf
             sBodyText += "<td colspan=" & Chr(34) & "3" & Chr(34) & ">" & vbCrLf
@@ -1696,7 +1696,7 @@ Module modHelp
         Dim dFactor As Double = 1.0
 
         If System.IO.File.Exists(sImageName) Then
-            Dim HelpImage As New Bitmap(sImageName)
+            Dim HelpImage As Bitmap = LoadImageFile(sImageName)
 
             ' The border row is added only when the picture file exists. A missing file leaves
             ' neither border nor picture on the page.

@@ -299,7 +299,7 @@ Module modMeasuresDB
                     ' The PNG is written to disk and the database only when a file name is set and
                     ' that file is not in use. Otherwise the save is skipped without any message.
                     If udtMeas.Photo <> "" And Not FileInUse(sFolderPath & udtMeas.Photo) Then
-                        picMeasPhoto.Image.Save(sFolderPath & udtMeas.Photo, System.Drawing.Imaging.ImageFormat.Png)
+                        SaveImageFile(picMeasPhoto.Image, sFolderPath & udtMeas.Photo, System.Drawing.Imaging.ImageFormat.Png)
                         Call SaveImageToDB("Image1Data", udtMeas.Photo)
                     End If
                 Else

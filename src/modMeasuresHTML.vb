@@ -226,7 +226,7 @@ Module modMeasuresHTML
         Dim gDivider As Double = 1.0
 
         If File.Exists(sImageName) = True Then
-            Dim image As Bitmap = New Bitmap(sImageName)
+            Dim image As Bitmap = LoadImageFile(sImageName)
 
             If image.Width > 700 Then
                 ' This equals Width / 700. For example, a 1400 x 1000 image gives a divider of 2

@@ -478,7 +478,7 @@ Module modPetsDesignerDB
         If File.Exists(sFilePath & sImageName & ".png") Then
             ' Image.FromFile keeps the .png open until the Image is disposed, so the file cannot
             ' be replaced or deleted while it is in use.
-            iconFile = Image.FromFile(sFilePath & sImageName & ".png")
+            iconFile = LoadImageFile(sFilePath & sImageName & ".png")
             ' The third argument is the item description. sPath is empty, so items carry no
             ' description.
             itmX = New GalleryItem(iconFile, sImageTitle, sPath)

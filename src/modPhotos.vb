@@ -55,26 +55,26 @@ Module modPhotos
                 ' The folder and file name are joined as they are, so destFolder must end with a
                 ' path separator.
                 fName = destFolder & destFileName
-                iSourceImage = System.Drawing.Bitmap.FromFile(sourceFileName)
+                iSourceImage = LoadImageFile(sourceFileName)
                 ' Only the JPEG extensions are matched in either case. Other extensions, or
                 ' upper-case .gif, .bmp or .png, write nothing.
                 If fName.EndsWith(".jpg") Or fName.EndsWith(".jpeg") Or fName.EndsWith(".JPG") Or fName.EndsWith(".JPEG") Then
                     ' If the target file is in use, it is skipped silently and the existing file
                     ' stays as it was.
                     If Not FileInUse(fName) Then
-                        newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Jpeg)
+                        SaveImageFile(newImage.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Jpeg)
                     End If
                 ElseIf fName.EndsWith(".gif") Then
                     If Not FileInUse(fName) Then
-                        newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Gif)
+                        SaveImageFile(newImage.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Gif)
                     End If
                 ElseIf fName.EndsWith(".bmp") Then
                     If Not FileInUse(fName) Then
-                        newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Bmp)
+                        SaveImageFile(newImage.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Bmp)
                     End If
                 ElseIf fName.EndsWith(".png") Then
                     If Not FileInUse(fName) Then
-                        newImage.ResizePhoto(iSourceImage, New Size(x, y)).Save(fName, ImageFormat.Png)
+                        SaveImageFile(newImage.ResizePhoto(iSourceImage, New Size(x, y)), fName, ImageFormat.Png)
                     End If
                 End If
             End If

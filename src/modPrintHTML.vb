@@ -172,7 +172,7 @@ Module modPrintHTML
 
             If bWatermark Then
                 If File.Exists(sPath) Then
-                    pic = footerSubdocument.Shapes.InsertPicture(footerSubdocument.CreatePosition(footerSubdocument.Range.End.ToInt()), System.Drawing.Image.FromFile(sPath))
+                    pic = footerSubdocument.Shapes.InsertPicture(footerSubdocument.CreatePosition(footerSubdocument.Range.End.ToInt()), LoadImageFile(sPath))
                     ' The offset is in the document's current unit. CLng rounds halves to even, so
                     ' a Letter page of 8.5x11 in gives an offset of 7 and 10.
                     pic.Offset = New System.Drawing.PointF(CLng(firstSection.Page.Width - 1.5), CLng(firstSection.Page.Height - 0.5))

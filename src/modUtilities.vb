@@ -491,4 +491,18 @@ Module modUtilities
         Return False
     End Function
 
+    ''' <summary>
+    ''' Image files are read and written through the file system rather than by GDI+ itself, so the
+    ''' program's backslash paths are found on every platform. The file is not kept open.
+    ''' </summary>
+    Friend Function LoadImageFile(sFileName As String) As Bitmap
+        Return New Bitmap(New MemoryStream(File.ReadAllBytes(sFileName)))
+    End Function
+
+    Friend Sub SaveImageFile(oImage As Image, sFileName As String, oFormat As Imaging.ImageFormat)
+        Using oStream As New FileStream(sFileName, FileMode.Create)
+            oImage.Save(oStream, oFormat)
+        End Using
+    End Sub
+
 End Module
