@@ -141,7 +141,7 @@ Partial Class frmDesigner
     Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 12.0!))
     Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 54.61624!))
     Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 45.38376!))
-    Me.TableLayoutPanel1.Controls.Add(Me.tabStyles, 0, 1)
+    Me.TableLayoutPanel1.Controls.Add(Me.tabStyles, 1, 1)
     Me.TableLayoutPanel1.Controls.Add(Me.XtraScrollableControl2, 2, 1)
     Me.TableLayoutPanel1.Controls.Add(Me.scrollHeader, 0, 0)
     Me.TableLayoutPanel1.Controls.Add(Me.XtraScrollableControl3, 0, 1)
