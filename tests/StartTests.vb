@@ -17,4 +17,25 @@ Public Class StartTests
         Assert.Equal("ObveBex", main.Text)
     End Sub
 
+    <Fact>
+    Public Sub ActivationIsRefusedAndEvaluationOpensHome()
+        Dim main = StartProgram()
+        Dim frmLicense = main.MdiChildren.OfType(Of frmLicense1).First
+        frmLicense.txtName.Text = "Ann Smith"
+        frmLicense.txtTelephone.Text = "555 0100"
+        frmLicense.txtEmail.Text = "ann@example.com"
+        frmLicense.txtProductKey.Text = "1234-ABCDEF"
+
+        AnswerMessages(0)
+        frmLicense.btnActivate.PerformClick()
+        Pump()
+        Assert.False(gbRetailMode)
+        Assert.Contains(Messages, Function(m) m.Contains("refused"))
+
+        frmLicense.btnEvaluate.PerformClick()
+        Pump()
+        Assert.False(gbRetailMode)
+        Assert.Contains(main.MdiChildren, Function(f) TypeOf f Is frmWelcome AndAlso f.Visible)
+    End Sub
+
 End Class
