@@ -66,6 +66,15 @@ Namespace DevExpress.XtraEditors
 
         Public Property AllowFormSkin As Boolean = True
 
+        ''' <summary>
+        ''' Hiding a modal form ends its ShowDialog. Mono enables the other windows again only when
+        ''' a DialogResult ends the dialog, so hiding one sets it.
+        ''' </summary>
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Not Visible AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+        End Sub
+
         Public ReadOnly Property Appearance As AppearanceObject
             Get
                 Return _appearance
