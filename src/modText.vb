@@ -22,7 +22,7 @@ Module modText
     Friend Sub AddText(pt As Point2d, sText As String, dAngle As Double, dHeight As Double)
         Try
             If dHeight <= 0 Then dHeight = dDefaultTextHeight
-            gActiveCAD.SetTextAngle(-1, dAngle)
+            gActiveCAD.SetTextAngle(-1, DEG2RAD(dAngle))
             gActiveCAD.SetTextHeight(-1, dHeight)
             Call AddTextBP(pt, sText)
             ' Back to level, so a later AddTextBP elsewhere is not written at this angle.

@@ -62,7 +62,7 @@ Namespace CADEngine.NET
                 e.Selected = False
             Next
             mDwg.MergeEnts(el, Affine.Translate(dx, dy))
-            Modified()
+            Invalidate()
             Return True
         End Function
 

@@ -57,6 +57,8 @@ Namespace CADEngine.NET
             Dim segs As New List(Of OSeg)
             Dim total = 0.0
             Dim made As New List(Of Ent)
+            Dim circles As New List(Of Ent)
+            Dim chains As New List(Of List(Of OSeg))
             For Each e In SelectedEnts()
                 Select Case e.Kind
                     Case KLine
@@ -76,12 +78,7 @@ Namespace CADEngine.NET
                             prev = p
                         Next
                     Case KCircle
-                        Dim r = Dist(e.Pts(0), e.Pts(1)) + distance
-                        If r > 0 Then
-                            Dim ne = NewEnt(KCircle, e.Pts(0), New PD(e.Pts(0).X + r, e.Pts(0).Y))
-                            made.Add(ne)
-                            total += Math.PI * r * r
-                        End If
+                        circles.Add(e)
                 End Select
             Next
 
@@ -112,8 +109,35 @@ Namespace CADEngine.NET
                     Next
                     If chain.Count > 1 AndAlso Dist(chain(0).P0(), chain(chain.Count - 1).P1()) < tol Then Exit Do
                 Loop
-                total += OffsetChain(chain, distance, mitre, tol, made)
+                chains.Add(chain)
             Loop
+
+            ' closed outlines lying inside another one are holes: their allowance goes inwards
+            Dim rings As New List(Of List(Of PD))
+            For Each ch In chains
+                If IsClosed(ch, tol) Then rings.Add(ChainPoly(ch))
+            Next
+            For Each c In circles
+                Dim ring As New List(Of PD)
+                Dim r = Dist(c.Pts(0), c.Pts(1))
+                For i = 0 To 179
+                    ring.Add(OnCircle(c.Pts(0), r, TwoPi * i / 180))
+                Next
+                rings.Add(ring)
+            Next
+            For Each ch In chains
+                Dim hole = IsClosed(ch, tol) AndAlso IsHole(ch(0).P0(), rings)
+                Dim a = OffsetChain(ch, distance, mitre, tol, made, hole)
+                total += If(hole, -a, a)
+            Next
+            For Each c In circles
+                Dim hole = IsHole(c.Pts(1), rings)
+                Dim r = Dist(c.Pts(0), c.Pts(1)) + If(hole, -distance, distance)
+                If r > 0 Then
+                    made.Add(NewEnt(KCircle, c.Pts(0), New PD(c.Pts(0).X + r, c.Pts(0).Y)))
+                    total += If(hole, -1, 1) * Math.PI * r * r
+                End If
+            Next
 
             For Each ne In made
                 ne.Layer = mSeamLayer
@@ -124,15 +148,39 @@ Namespace CADEngine.NET
             Return total
         End Function
 
-        Private Function OffsetChain(chain As List(Of OSeg), d As Double, mitre As Boolean, tol As Double, made As List(Of Ent)) As Double
-            Dim closed = Dist(chain(0).P0(), chain(chain.Count - 1).P1()) < tol AndAlso
-                         (chain.Count > 1 OrElse (chain(0).IsArc AndAlso Math.Abs(chain(0).Sp) > Math.PI))
+        Private Shared Function IsClosed(chain As List(Of OSeg), tol As Double) As Boolean
+            Return Dist(chain(0).P0(), chain(chain.Count - 1).P1()) < tol AndAlso
+                   (chain.Count > 1 OrElse (chain(0).IsArc AndAlso Math.Abs(chain(0).Sp) > Math.PI))
+        End Function
+
+        Private Shared Function ChainPoly(chain As List(Of OSeg)) As List(Of PD)
             Dim poly As New List(Of PD)
             For Each s In chain
                 s.AddPolyTo(poly)
             Next
             poly.Add(chain(chain.Count - 1).P1())
-            Dim side = If(PolyArea(poly) >= 0, 1, -1) ' 1: outside is on the right of the direction of travel
+            Return poly
+        End Function
+
+        ''' <summary>True when p lies inside an odd number of the other rings.</summary>
+        Private Shared Function IsHole(p As PD, rings As List(Of List(Of PD))) As Boolean
+            Dim n = 0
+            For Each ring In rings
+                Dim onIt = False, inside = False
+                For i = 0 To ring.Count - 1
+                    Dim a = ring(i), b = ring((i + 1) Mod ring.Count)
+                    If SegDist(p, a, b) < 0.0001 Then onIt = True : Exit For
+                    If (a.Y > p.Y) <> (b.Y > p.Y) AndAlso p.X < a.X + (p.Y - a.Y) * (b.X - a.X) / (b.Y - a.Y) Then inside = Not inside
+                Next
+                If inside AndAlso Not onIt Then n += 1
+            Next
+            Return n Mod 2 = 1
+        End Function
+
+        Private Function OffsetChain(chain As List(Of OSeg), d As Double, mitre As Boolean, tol As Double, made As List(Of Ent), hole As Boolean) As Double
+            Dim closed = IsClosed(chain, tol)
+            Dim side = If(PolyArea(ChainPoly(chain)) >= 0, 1, -1) ' 1: outside is on the right of the direction of travel
+            If hole Then side = -side
 
             ' offset each piece
             Dim offs As New List(Of OSeg)
@@ -191,9 +239,9 @@ Namespace CADEngine.NET
                 pieces.AddRange(joins(i))
             Next
 
-            Dim outline As New List(Of PD)
+            Dim area = 0.0
             For Each s In pieces
-                s.AddPolyTo(outline)
+                area += PieceArea(s)
                 If s.IsArc Then
                     Dim ne = NewEnt(KArc)
                     ne.Pts = ArcPts(s.C, s.R, s.A0, s.Sp)
@@ -202,7 +250,18 @@ Namespace CADEngine.NET
                     made.Add(NewEnt(KLine, s.A, s.B))
                 End If
             Next
-            Return Math.Abs(PolyArea(outline))
+            If Not closed Then
+                Dim a = pieces(pieces.Count - 1).P1(), b = pieces(0).P0()
+                area += (a.X * b.Y - b.X * a.Y) / 2
+            End If
+            Return Math.Abs(area)
+        End Function
+
+        ''' <summary>The piece's share of the enclosed area (half the integral of x dy - y dx along it).</summary>
+        Private Shared Function PieceArea(s As OSeg) As Double
+            If Not s.IsArc Then Return (s.A.X * s.B.Y - s.B.X * s.A.Y) / 2
+            Dim a1 = s.A0 + s.Sp
+            Return (s.R * s.C.X * (Math.Sin(a1) - Math.Sin(s.A0)) - s.R * s.C.Y * (Math.Cos(a1) - Math.Cos(s.A0)) + s.R * s.R * s.Sp) / 2
         End Function
 
         Private Shared Function LineLine(p As PD, t As PD, q As PD, u As PD, ByRef x As PD) As Boolean

@@ -12,7 +12,7 @@ Namespace CADEngine.NET
         Private Const ZoomWindowId As Integer = 2273
         Private mWinMin As PD
         Private mWinMax As PD
-        Private ReadOnly mZoomStack As New Stack(Of PD())
+        Private ReadOnly mZoomStack As New List(Of PD())
         Private mShowConstruction As Boolean
         Private mShowHandles As Boolean
         Private mAutoFocus As Boolean
@@ -67,7 +67,8 @@ Namespace CADEngine.NET
         ' ---------------------------------------------------------------- zoom
 
         Private Sub SetWindow(mn As PD, mx As PD, Optional remember As Boolean = True)
-            If remember Then mZoomStack.Push({mWinMin, mWinMax})
+            If remember Then mZoomStack.Add({mWinMin, mWinMax})
+            If mZoomStack.Count > 50 Then mZoomStack.RemoveAt(0)
             mWinMin = mn : mWinMax = mx
             UpdateScrollBars()
             Invalidate()
@@ -123,7 +124,8 @@ Namespace CADEngine.NET
 
         Public Sub ZoomPreviousTool()
             If mZoomStack.Count = 0 Then Exit Sub
-            Dim w = mZoomStack.Pop()
+            Dim w = mZoomStack(mZoomStack.Count - 1)
+            mZoomStack.RemoveAt(mZoomStack.Count - 1)
             SetWindow(w(0), w(1), False)
         End Sub
 
@@ -241,10 +243,9 @@ Namespace CADEngine.NET
             Invalidate()
         End Sub
 
+        ''' <summary>Ends the tool in use (zoom window or user tool) without reporting it.</summary>
         Public Sub ClearCommand()
-            mZoomWindowActive = False
-            If mToolId = ZoomWindowId Then mToolId = 0
-            Cursor = Cursors.Default
+            EndTool()
         End Sub
 
         Public Sub AbortOperation()

@@ -350,7 +350,7 @@ Namespace CADEngine.NET
         Public Sub ClearDrawing()
             mDwg.Clear()
             mSection = Nothing
-            Modified()
+            Invalidate()
         End Sub
 
         Public Sub PurgeErased()

@@ -99,6 +99,7 @@ Namespace CADEngine.NET
             For i = 0 To Pts.Count - 1
                 Pts(i) = m.Apply(Pts(i))
             Next
+            If m.A = 1 AndAlso m.B = 0 AndAlso m.C = 0 AndAlso m.D = 1 Then Exit Sub
             Select Case Kind
                 Case KText
                     Dim vx = m.A * Math.Cos(Angle) + m.B * Math.Sin(Angle)
