@@ -61,6 +61,10 @@ Module modGuideSheets
             Case 1 : GuideSheetsClothing()
             Case 3 : GuideSheetsHats()
         End Select
+        If udtStyle.PocketName <> "" And udtStyle.PocketName <> "No Pocket" Then
+            PocketGuideSheet(sBodyText)
+            If udtStyle.Flap Then FlapGuideSheet(sBodyText)
+        End If
         sBodyText &= "</table>" & vbNewLine
         sBodyText &= "<table>" & vbNewLine
         sBodyText &= "<tr>" & vbNewLine
@@ -107,7 +111,7 @@ Module modGuideSheets
         sBodyText &= "</td>" & vbNewLine
         sBodyText &= "</tr>" & vbNewLine
         If File.Exists(sFileName) Then
-            oBitMap = New System.Drawing.Bitmap(sFileName)
+            oBitMap = LoadImageFile(sFileName)
             sBodyText &= "<tr>" & vbNewLine
             sBodyText &= "<td align=""center"" colspan=""1"">" & vbNewLine
             sBodyText = sBodyText & "<div><img src=""" & sFileName & """" & " width=""" & oBitMap.Width & """" & " height=""" & oBitMap.Height & """" & " /></div>" & vbNewLine
@@ -122,7 +126,7 @@ Module modGuideSheets
     Friend Sub PlaceImageBelow(ByVal sImageName As String)
         Dim oBitMap As System.Drawing.Bitmap
         If File.Exists(sImageName) Then
-            oBitMap = New System.Drawing.Bitmap(sImageName)
+            oBitMap = LoadImageFile(sImageName)
             sBodyText &= "<tr>" & vbNewLine
             sBodyText &= "<td colspan=""3"">" & vbNewLine
             sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt=""" & Chr(34) & Chr(34) & " /></div>" & vbNewLine

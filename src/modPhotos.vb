@@ -28,7 +28,7 @@ Module modPhotos
             picMeasPhoto.Load(sFileName)
             picMeasPhoto.SizeMode = PictureBoxSizeMode.Zoom
             ' Check image width and keep the aspect ratio
-            Dim bmp = New System.Drawing.Bitmap(sFileName)
+            Dim bmp = LoadImageFile(sFileName)
 
             ' Images 240 pixels wide or narrower keep their size and are never enlarged.
             If bmp.Width > 240 Then
