@@ -132,13 +132,13 @@ Public Class frmMeasure
 
                     ' A response of 2 confirms. Any other value leaves the chart in place.
                     If iResponse = 2 Then
+                        udtMeas.PetName = sName
                         DeleteMeasurementRecord()
 
                         ' After the delete the form falls back to the sample chart, which the
                         ' checks above keep from being deleted.
                         udtMeas.PetName = "Sample_Chart"
-                        LoadMeasurementChart()
-                        SetMeasurements()
+                        OpenMeasurementChart()
 
                         txtPetName.Text = udtMeas.PetName
                     End If
@@ -415,7 +415,7 @@ Public Class frmMeasure
                 sFileExt = GetFileExtension(sFileName)
                 ' The photo is always stored under the chart name with a .png ending, whatever the
                 ' source type. For example, "Rex" gives "Rex_Photo.png".
-                sNewFileName = udtMeas.PetName & "_Photo.png"
+                sNewFileName = Trim(txtChartName.Text) & "_Photo.png"
 
                 If sFileName <> "" Then
 

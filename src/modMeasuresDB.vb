@@ -24,8 +24,8 @@ Module modMeasuresDB
                 frmMeasure.optGender1.Checked = True
             End If
 
-            ' Empty notes leave whatever text the box already holds.
-            If udtMeas.Notes <> "" Then txtNotes.Text = udtMeas.Notes
+            ' Empty notes empty the box, so a chart without notes does not keep the previous chart's.
+            txtNotes.Text = udtMeas.Notes
 
         Catch ex As Exception
             Dim sFunctName As String = System.Reflection.MethodBase.GetCurrentMethod().Name

@@ -23,8 +23,7 @@ Module modPhotos
         Dim iNewHeight As Integer = 0
 
         Try
-            ' The picture box shows the full-size original, scaled by Zoom. Only the resized copy
-            ' is written to disk.
+            ' The picture box first shows the full-size original, scaled by Zoom.
             picMeasPhoto.Load(sFileName)
             picMeasPhoto.SizeMode = PictureBoxSizeMode.Zoom
             ' Check image width and keep the aspect ratio
@@ -42,6 +41,9 @@ Module modPhotos
                 iNewHeight = bmp.Height
                 ResizeImage(sFileName, destFolder, destFileName, iNewWidth, iNewHeight)
             End If
+            ' The box then shows the resized copy, which is what the chart's save writes back to
+            ' the photo file and stores in Image1Data.
+            picMeasPhoto.Image = LoadImageFile(destFolder & destFileName)
 
         Catch ex As Exception
             Dim sMethodName As String = MethodBase.GetCurrentMethod().Name
