@@ -426,7 +426,8 @@ Namespace DevExpress.XtraBars.Ribbon
                 caption.Text = grp.Caption
                 _gallery.Appearance.GroupCaption.ApplyTo(caption)
                 caption.Height = caption.Font.Height + 8
-                caption.Width = Math.Max(50, c.ClientSize.Width - 25)
+                ' only as wide as its text: a wider line would widen the scrolling area and the rows with it
+                caption.Width = TextRenderer.MeasureText(caption.Text, caption.Font).Width + 8
                 caption.TextAlign = ContentAlignment.MiddleLeft
                 c.Controls.Add(caption)
                 c.SetFlowBreak(caption, True)
