@@ -435,16 +435,16 @@ Module modUtilities
     Friend Sub KillTempFiles()
         Dim sTempFile As String = "'"
         Dim sTempPath As String = gsSystemPath & "\Contents\"
-        sTempFile = sTempPath & "patterns.las"
+        sTempFile = sTempPath & "Patterns.las"
 
 
         ' Locked temp files are left in place rather than raising an error.
         If File.Exists(sTempFile) And FileInUse(sTempFile) = False Then Kill(sTempFile)
-        sTempFile = sTempPath & "pocket.las"
+        sTempFile = sTempPath & "Pocket.las"
         If File.Exists(sTempFile) And FileInUse(sTempFile) = False Then Kill(sTempFile)
         sTempFile = sTempPath & "print.las"
         If File.Exists(sTempFile) And FileInUse(sTempFile) = False Then Kill(sTempFile)
-        sTempFile = sTempPath & "temp.las"
+        sTempFile = sTempPath & "Temp.las"
         If File.Exists(sTempFile) And FileInUse(sTempFile) = False Then Kill(sTempFile)
         sTempFile = sTempPath & "Sketch.png"
         If File.Exists(sTempFile) And FileInUse(sTempFile) = False Then Kill(sTempFile)
