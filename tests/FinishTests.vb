@@ -209,11 +209,7 @@ Public Class FinishTests
         End Try
     End Sub
 
-    ' Skipped until the lead mends it: under Mono, disposing the designer (Next) shuts the null web
-    ' browser engine down for every WebBrowser (Mono.NullBrowser.Base.initialized = False), so
-    ' the first modal box shown over frmPrint throws in webSummary.Refresh (Navigation Is Nothing)
-    ' and the refusal comes out as "Error 91: PrintStyle".
-    <Fact(Skip:="Mono WebBrowser engine shut down by the disposed designer; see comment")>
+    <Fact>
     Public Sub SampleChartRefusesPrintSummaryAndSave()
         Assert.Contains("Sample", udtMeas.PetName)
         Dim sSaved = Path.Combine(gsSystemPath, "Patterns", "Sweater_" & udtMeas.PetName & ".las")

@@ -75,6 +75,29 @@ Namespace DevExpress.XtraEditors
             If Not Visible AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
         End Sub
 
+        Private Shared ReadOnly _keptBrowsers As New List(Of WebBrowser)
+
+        ''' <summary>
+        ''' Mono's web browser without an engine keeps one state for all its instances, and
+        ''' disposing any of them breaks the others; so under Mono a form's web browsers are taken
+        ''' off it and kept rather than disposed with it.
+        ''' </summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then KeepWebBrowsers(Me)
+            MyBase.Dispose(disposing)
+        End Sub
+
+        Private Shared Sub KeepWebBrowsers(oParent As Control)
+            For Each oControl As Control In New List(Of Control)(oParent.Controls.Cast(Of Control))
+                If TypeOf oControl Is WebBrowser Then
+                    oParent.Controls.Remove(oControl)
+                    _keptBrowsers.Add(DirectCast(oControl, WebBrowser))
+                Else
+                    KeepWebBrowsers(oControl)
+                End If
+            Next
+        End Sub
+
         Public ReadOnly Property Appearance As AppearanceObject
             Get
                 Return _appearance
