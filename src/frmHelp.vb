@@ -212,13 +212,13 @@ Public Class frmHelp
         Dim iMovie As Integer
         ' A wmplayer.exe major version above 10 counts as Windows Media Player 12. Only then is
         ' the embedded player used; older versions hand the movie to the system's default player.
-        Dim versionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "Windows Media Player", "wmplayer.exe"))
+        Dim sWMPlayer As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles), "Windows Media Player", "wmplayer.exe")
         Dim bWMP12Installed As Boolean = False
         If Not bIsLoading Then
             ' The node Tag holds the movie number 1 to 4. A missing tag converts to 0, and any
             ' unmatched number leaves sMovie empty, so the not-found message is shown.
             iMovie = CInt(tvVideos.SelectedNode.Tag)
-            If versionInfo.FileMajorPart > 10 Then bWMP12Installed = True
+            If File.Exists(sWMPlayer) AndAlso FileVersionInfo.GetVersionInfo(sWMPlayer).FileMajorPart > 10 Then bWMP12Installed = True
             Select Case iMovie
                 Case 1
                     sMovie = (sMovieFolder + "BrivoMex.mp4")
