@@ -28,7 +28,7 @@ Module modVersion
                 totalBytesRead += bytesRead
                 bytesToRead -= bytesRead
             Loop
-            Dim myFileStream As New FileStream(sFileName, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim myFileStream As New FileStream(sFileName, FileMode.Create, FileAccess.Write)
             myFileStream.Write(data, 0, totalBytesRead)
             myStream.Close()
             myFileStream.Close()
