@@ -75,6 +75,14 @@ Namespace DevExpress.XtraEditors
             If Not Visible AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
         End Sub
 
+        ''' <summary>
+        ''' Disposing a modal form ends its ShowDialog the same way.
+        ''' </summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+            MyBase.Dispose(disposing)
+        End Sub
+
         Public ReadOnly Property Appearance As AppearanceObject
             Get
                 Return _appearance
