@@ -80,9 +80,11 @@ Namespace DevExpress.XtraEditors
         ''' <summary>
         ''' Mono's web browser without an engine keeps one state for all its instances, and
         ''' disposing any of them breaks the others; so under Mono a form's web browsers are taken
-        ''' off it and kept rather than disposed with it.
+        ''' off it and kept rather than disposed with it. Disposing a modal form ends its ShowDialog
+        ''' the same way as hiding it.
         ''' </summary>
         Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
             If disposing AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then KeepWebBrowsers(Me)
             MyBase.Dispose(disposing)
         End Sub
