@@ -146,7 +146,7 @@ Public Class frmPrint
                 If Not FileInUse(gsStylePic) Then
                     CAD2.SaveBitmap(gsStylePic, lWidth, lHeight)
                 End If
-                picStylePicFront.Load(gsStylePic)
+                picStylePicFront.Image = LoadImageFile(gsStylePic)
             End If
 
             ' Page 0 is Patterns and page 1 is Summary, in the designer's AddRange order. Pattern

@@ -130,7 +130,7 @@ Module modLicense
     ''' Reads the licence ID and password from the Licenses table of the licence file.
     ''' </summary>
     Friend Sub GetLicenseID()
-        Dim oConn As New SqlServerCe.SqlCeConnection("Data Source=" & gsSystemPath & "" & GetINIFile())
+        Dim oConn As New SqlServerCe.SqlCeConnection("Data Source=" & gsSystemPath & "\" & GetINIFile())
         Dim dt As New DataTable
         Try
             udtGlobal.ComputerID = GetComputerID()
