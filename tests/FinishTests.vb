@@ -7,6 +7,13 @@ Imports ZennoNo.My
 ''' the designer as the user reaches them.
 ''' </summary>
 Public Class FinishTests
+    Implements IDisposable
+
+    Private tmrPreview As Timer
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If tmrPreview IsNot Nothing Then tmrPreview.Stop()
+    End Sub
 
     ''' <summary>
     ''' Home › the style type's button opens the designer; picking a style in the gallery sets its
@@ -68,7 +75,8 @@ Public Class FinishTests
     ''' <summary>Closes the print preview when it opens and keeps its title.</summary>
     Private Function ClosePreviewWhenShown() As List(Of String)
         Dim lstShown As New List(Of String)
-        Dim tmr As New Timer With {.Interval = 100}
+        tmrPreview = New Timer With {.Interval = 100}
+        Dim tmr = tmrPreview
         AddHandler tmr.Tick, Sub()
                                  For Each f In Application.OpenForms.OfType(Of DevExpress.XtraPrinting.Preview.PrintPreviewFormEx).ToList
                                      If f.Visible Then lstShown.Add(f.Text) : f.Close()
@@ -203,6 +211,8 @@ Public Class FinishTests
                 Next
             End Using
         Finally
+            udtMeas.PetName = "Rex"
+            DeleteMeasurementRecord()
             udtMeas = udtSavedMeas
             udtPrint = udtSavedPrint
             If fp IsNot Nothing Then fp.Dispose()
