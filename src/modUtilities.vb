@@ -98,7 +98,7 @@ Module modUtilities
 
             ' Ping throws when there is no network at all. The catch then leaves the result at its
             ' default False.
-            If My.Computer.Network.Ping("www.google.com") Then
+            If My.Computer.Network.Ping(New Uri(My.Settings.UpdateSite).Host) Then
 
                 IsConnectionAvailable = True
 
