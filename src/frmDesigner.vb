@@ -289,7 +289,9 @@ Public Class frmDesigner
     If bIsLoading Then Exit Sub
     'Save flap setting and draw the pattern
     udtStyle.Flap = chkFlap.Checked
+    gActiveCAD = CAD3
     DrawPocket()
+    gActiveCAD = CAD1
   End Sub
   Private Sub lblSave_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles lblSave.ItemClick
     Dim bResult As Boolean = False

@@ -23,10 +23,14 @@ Module modComboBoxes
                     udtSetting.LegLength = CInt(sValue) / udtGlobal.dUnits
                 Case "cmbPktHeight"
                     udtSetting.PocketHeight = CInt(sValue) / udtGlobal.dUnits
+                    gActiveCAD = gPocketCAD
                     DrawPocket()
+                    gActiveCAD = CAD1
                 Case "cmbPktWidth"
                     udtSetting.PocketWidth = CInt(sValue) / udtGlobal.dUnits
+                    gActiveCAD = gPocketCAD
                     DrawPocket()
+                    gActiveCAD = CAD1
                 Case "cmbWidth"
                     udtSetting.Width = CInt(sValue) / udtGlobal.dUnits
                 Case "cmbSeams"
