@@ -315,7 +315,7 @@ Namespace DevExpress.XtraBars.Ribbon
         End Function
 
         Friend Sub Changed()
-            _owner.RebuildView()
+            _owner.RequestRebuild()
         End Sub
 
         Friend Sub OnItemCheckedChanged(item As GalleryItem)
@@ -411,8 +411,24 @@ Namespace DevExpress.XtraBars.Ribbon
             Return bmp
         End Function
 
+        Private _rebuildPending As Boolean
+
+        ''' <summary>
+        ''' Changes made together to a shown gallery (filled item by item) are shown in one rebuild,
+        ''' once the caller has finished and the window messages are handled.
+        ''' </summary>
+        Friend Sub RequestRebuild()
+            If Not IsHandleCreated Then
+                RebuildView()
+            ElseIf Not _rebuildPending Then
+                _rebuildPending = True
+                BeginInvoke(New MethodInvoker(AddressOf RebuildView))
+            End If
+        End Sub
+
         ''' <summary>Lays out the groups and items again after they change.</summary>
         Friend Sub RebuildView()
+            _rebuildPending = False
             If _initializing Then Return
             Dim c As GalleryControlClient = Client()
             c.SuspendLayout()
