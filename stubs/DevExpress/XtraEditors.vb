@@ -75,6 +75,15 @@ Namespace DevExpress.XtraEditors
             If Not Visible AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
         End Sub
 
+        ''' <summary>
+        ''' Disposing a modal form ends its ShowDialog too: the DialogResult is set first, so Mono
+        ''' leaves the dialog's loop and enables the other windows again.
+        ''' </summary>
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+            MyBase.Dispose(disposing)
+        End Sub
+
         Public ReadOnly Property Appearance As AppearanceObject
             Get
                 Return _appearance
