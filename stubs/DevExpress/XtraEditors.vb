@@ -75,14 +75,31 @@ Namespace DevExpress.XtraEditors
             If Not Visible AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
         End Sub
 
+        Private _disposeAfterDialog As Boolean
+
         ''' <summary>
-        ''' Disposing a modal form ends its ShowDialog too: the DialogResult is set first, so Mono
-        ''' leaves the dialog's loop and enables the other windows again.
+        ''' Disposing a modal form ends its ShowDialog: Mono leaves a dialog's loop only while the
+        ''' form still has its window, so the form is hidden with a DialogResult here and disposed
+        ''' when ShowDialog returns.
         ''' </summary>
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+            If disposing AndAlso Modal Then
+                If DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+                Hide()
+                _disposeAfterDialog = True
+                Exit Sub
+            End If
             MyBase.Dispose(disposing)
         End Sub
+
+        Public Shadows Function ShowDialog() As DialogResult
+            Dim result As DialogResult = MyBase.ShowDialog()
+            If _disposeAfterDialog Then
+                _disposeAfterDialog = False
+                Dispose()
+            End If
+            Return result
+        End Function
 
         Public ReadOnly Property Appearance As AppearanceObject
             Get
