@@ -299,7 +299,11 @@ Namespace DevExpress.XtraBars
             End If
             ti.ToolTipText = If(_hint <> "", _hint, _caption.Replace("&", ""))
             ti.Enabled = _enabled
-            ti.Available = (_visibility <> BarItemVisibility.Never)
+            If ti.Available <> (_visibility <> BarItemVisibility.Never) Then
+                ti.Available = (_visibility <> BarItemVisibility.Never)
+                ' Mono lays the strip out again only when told, so an item made visible is placed.
+                If ti.Owner IsNot Nothing Then ti.Owner.PerformLayout()
+            End If
             If _alignment = BarItemLinkAlignment.Right Then ti.Alignment = ToolStripItemAlignment.Right
             Dim f As Font = _itemAppearance.Normal.FontInUse
             If f IsNot Nothing Then ti.Font = f
