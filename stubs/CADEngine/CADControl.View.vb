@@ -22,6 +22,7 @@ Namespace CADEngine.NET
         Private mZoomWindowActive As Boolean
         Private mDragStart As Point?
         Private mDragNow As Point
+        Private mMoving As Boolean
         Private mDelayTimer As Timer
         Private mHS As HScrollBar
         Private mVS As VScrollBar
@@ -308,6 +309,9 @@ Namespace CADEngine.NET
             If e.Button = MouseButtons.Left Then
                 mDragStart = e.Location
                 mDragNow = e.Location
+                ' a drag that starts on a selected entity moves the selection
+                Dim hit = If(mZoomWindowActive OrElse mToolId <> 0, Nothing, PickAt(ToWorld(e.Location), True))
+                mMoving = hit IsNot Nothing AndAlso hit.Selected
                 If Not mZoomWindowActive AndAlso (mToolId <> 0 OrElse mIntercept) Then
                     Dim w = ToWorld(e.Location)
                     RaiseEvent UserToolLButtonDown(w.X, w.Y)
@@ -344,6 +348,12 @@ Namespace CADEngine.NET
                 Exit Sub
             End If
             If mToolId <> 0 Then
+                Invalidate()
+                Exit Sub
+            End If
+            If mMoving Then
+                mMoving = False
+                If dragged Then MoveSelected(a.X, a.Y, b.X, b.Y)
                 Invalidate()
                 Exit Sub
             End If
@@ -413,7 +423,7 @@ Namespace CADEngine.NET
             Dim area = DrawArea()
             g.SetClip(area)
             RenderDrawing(g, mDwg, ViewMap(), False, 1, True, mShowConstruction, mShowHandles)
-            If mDragStart.HasValue AndAlso mPreview Then
+            If mDragStart.HasValue AndAlso mPreview AndAlso Not mMoving Then
                 Dim s = mDragStart.Value
                 Dim r = Rectangle.FromLTRB(Math.Min(s.X, mDragNow.X), Math.Min(s.Y, mDragNow.Y), Math.Max(s.X, mDragNow.X), Math.Max(s.Y, mDragNow.Y))
                 Using p As New Pen(Color.Gray) With {.DashStyle = If(mDragNow.X < s.X, DashStyle.Dash, DashStyle.Solid)}
