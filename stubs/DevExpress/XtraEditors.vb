@@ -75,12 +75,15 @@ Namespace DevExpress.XtraEditors
             If Not Visible AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
         End Sub
 
+        Private Shared ReadOnly _keptBrowsers As New List(Of WebBrowser)
         Private _disposeAfterDialog As Boolean
 
         ''' <summary>
-        ''' Disposing a modal form ends its ShowDialog: Mono leaves a dialog's loop only while the
-        ''' form still has its window, so the form is hidden with a DialogResult here and disposed
-        ''' when ShowDialog returns.
+        ''' Mono's web browser without an engine keeps one state for all its instances, and
+        ''' disposing any of them breaks the others; so under Mono a form's web browsers are taken
+        ''' off it and kept rather than disposed with it. Disposing a modal form ends its ShowDialog:
+        ''' Mono leaves a dialog's loop only while the form still has its window, so the form is
+        ''' hidden with a DialogResult here and disposed when ShowDialog returns.
         ''' </summary>
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso Modal Then
@@ -89,6 +92,7 @@ Namespace DevExpress.XtraEditors
                 _disposeAfterDialog = True
                 Exit Sub
             End If
+            If disposing AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then KeepWebBrowsers(Me)
             MyBase.Dispose(disposing)
         End Sub
 
@@ -100,6 +104,17 @@ Namespace DevExpress.XtraEditors
             End If
             Return result
         End Function
+
+        Private Shared Sub KeepWebBrowsers(oParent As Control)
+            For Each oControl As Control In New List(Of Control)(oParent.Controls.Cast(Of Control))
+                If TypeOf oControl Is WebBrowser Then
+                    oParent.Controls.Remove(oControl)
+                    _keptBrowsers.Add(DirectCast(oControl, WebBrowser))
+                Else
+                    KeepWebBrowsers(oControl)
+                End If
+            Next
+        End Sub
 
         Public ReadOnly Property Appearance As AppearanceObject
             Get
