@@ -351,12 +351,13 @@ Namespace CADEngine.NET
                 Invalidate()
                 Exit Sub
             End If
-            If mMoving Then
+            If mMoving AndAlso dragged Then
                 mMoving = False
-                If dragged Then MoveSelected(a.X, a.Y, b.X, b.Y)
+                MoveSelected(a.X, a.Y, b.X, b.Y)
                 Invalidate()
                 Exit Sub
             End If
+            mMoving = False
             If dragged Then
                 If Not mAddToSelection Then DeSelectAll()
                 ' left to right: window; right to left: crossing
