@@ -76,18 +76,34 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Private Shared ReadOnly _keptBrowsers As New List(Of WebBrowser)
+        Private _disposeAfterDialog As Boolean
 
         ''' <summary>
         ''' Mono's web browser without an engine keeps one state for all its instances, and
         ''' disposing any of them breaks the others; so under Mono a form's web browsers are taken
-        ''' off it and kept rather than disposed with it. Disposing a modal form ends its ShowDialog
-        ''' the same way as hiding it.
+        ''' off it and kept rather than disposed with it. Disposing a modal form ends its ShowDialog:
+        ''' Mono leaves a dialog's loop only while the form still has its window, so the form is
+        ''' hidden with a DialogResult here and disposed when ShowDialog returns.
         ''' </summary>
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+            If disposing AndAlso Modal Then
+                If DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+                Hide()
+                _disposeAfterDialog = True
+                Exit Sub
+            End If
             If disposing AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then KeepWebBrowsers(Me)
             MyBase.Dispose(disposing)
         End Sub
+
+        Public Shadows Function ShowDialog() As DialogResult
+            Dim result As DialogResult = MyBase.ShowDialog()
+            If _disposeAfterDialog Then
+                _disposeAfterDialog = False
+                Dispose()
+            End If
+            Return result
+        End Function
 
         Private Shared Sub KeepWebBrowsers(oParent As Control)
             For Each oControl As Control In New List(Of Control)(oParent.Controls.Cast(Of Control))
