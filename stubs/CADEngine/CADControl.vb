@@ -490,15 +490,32 @@ Namespace CADEngine.NET
                 If filtered AndAlso Not Selectable(e) Then Continue For
                 Dim pls = Polys(e)
                 Dim d = PolyDist(p, pls)
-                If e.Kind = KText OrElse e.Kind = KImage Then
-                    Dim mn, mx As PD
-                    If Extents(pls, mn, mx) AndAlso p.X >= mn.X AndAlso p.X <= mx.X AndAlso p.Y >= mn.Y AndAlso p.Y <= mx.Y Then d = 0
-                End If
+                If InsideBox(e, Affine.Identity, p, 0) Then d = 0
                 If d <= tol AndAlso d <= bestD Then
                     best = e : bestD = d
                 End If
             Next
             Return best
+        End Function
+
+        ''' <summary>True when p lies inside the box of a text or image, or of one a symbol holds.</summary>
+        Private Function InsideBox(e As Ent, m As Affine, p As PD, depth As Integer) As Boolean
+            Select Case e.Kind
+                Case KText, KImage
+                    Dim pls As New List(Of PD())
+                    Flatten(e, m, mDwg.Blocks, pls)
+                    Dim mn, mx As PD
+                    Return Extents(pls, mn, mx) AndAlso p.X >= mn.X AndAlso p.X <= mx.X AndAlso p.Y >= mn.Y AndAlso p.Y <= mx.Y
+                Case KSymbol
+                    Dim bd As BlockDef = Nothing
+                    If depth < 16 AndAlso mDwg.Blocks.TryGetValue(e.Text, bd) Then
+                        Dim mm = m.Compose(e.InsertMap())
+                        For Each se In bd.Ents
+                            If Not se.Erased AndAlso InsideBox(se, mm, p, depth + 1) Then Return True
+                        Next
+                    End If
+            End Select
+            Return False
         End Function
 
         ''' <summary>Point at a distance along an entity, measured from the end nearest (sx, sy). Returns 1 when found, 0 otherwise.</summary>
