@@ -71,6 +71,9 @@ Module modCADTools
                     If lKind = 125 Then
                         bRet = gActiveCAD.ComputeCenter(lEHandle, gdpP0.X, gdpP0.Y)
                         RotateSelectedBP(gdpP0, dRotAngle)
+                        ' The whole selection has turned, and FirstSelected above would find the
+                        ' same image again, so the walk ends here.
+                        Exit Do
                     End If
                 End If
                 bRet = gActiveCAD.NextSelected(lEHandle)
