@@ -390,7 +390,7 @@ Public Class frmPrint
     End Sub
 
     Private Sub btnFolder_Click(sender As Object, e As EventArgs) Handles tbFolder.ItemClick
-        Process.Start("explorer.exe", gsSystemPath & "\Patterns\")
+        Process.Start("explorer.exe", Path.Combine(gsSystemPath, "Patterns"))
     End Sub
 
     Private Sub chkSE_CheckedChanged(sender As Object, e As ItemClickEventArgs) Handles chkSE.CheckedChanged
