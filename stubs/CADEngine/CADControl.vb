@@ -883,9 +883,10 @@ Namespace CADEngine.NET
                     mDwg.Add(c)
                 Next
                 e.Erased = True
-                e.Selected = False
                 changed = True
             Next
+            ' Like the other tools, explode uses up the selection it worked on.
+            DeSelectAll()
             If changed Then Modified()
         End Sub
 
