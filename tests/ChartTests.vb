@@ -8,7 +8,6 @@ Public Class ChartTests
 
     Private WithEvents tmrDialogs As Timer
     Private sPickFile As String = ""
-    Private bPreviewShown As Boolean = False
 
     ''' <summary>Opens the chart screen as Home's Measurements button does.</summary>
     Private Function OpenMeasure() As frmMeasure
@@ -24,28 +23,11 @@ Public Class ChartTests
         Return MyProject.Forms.frmMeasure
     End Function
 
-    ''' <summary>Clicks the chart screen's toolbar button with this caption.</summary>
-    Private Sub ClickBar(frm As Form, sCaption As String)
-        For Each bar In AllControls(frm).OfType(Of ToolStrip)()
-            For Each item As ToolStripItem In bar.Items
-                If item.Text = sCaption Then item.PerformClick() : Pump() : Exit Sub
-            Next
-        Next
-        Throw New InvalidOperationException("No toolbar button " & sCaption)
-    End Sub
-
-    Private Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
-    ''' <summary>Answers the photo file dialog with sPickFile and closes the print preview.</summary>
+    ''' <summary>Answers the photo file dialog with sPickFile.</summary>
     Private Sub tmrDialogs_Tick(sender As Object, e As EventArgs) Handles tmrDialogs.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If Not f.Visible Then Continue For
-            If TypeOf f Is DevExpress.XtraPrinting.Preview.PrintPreviewFormEx Then
-                bPreviewShown = True
-                f.Close()
-            ElseIf f.GetType.Name = "DialogForm" Then
+            If f.GetType.Name = "DialogForm" Then
                 AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = sPickFile
                 AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
             End If
@@ -54,6 +36,7 @@ Public Class ChartTests
 
     Private Sub CloseMeasure(frm As frmMeasure)
         tmrDialogs.Stop()
+        StopClosingPreviews()
         frm.Dispose()
         For Each home In Application.OpenForms.OfType(Of frmWelcome).ToList
             home.Dispose()
@@ -101,7 +84,7 @@ Public Class ChartTests
             End Using
 
             EnterChart(frm, "Biscuit", 18, "Short coat")
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.optGender1, {EventArgs.Empty})
+            ClickControl(frm.optGender1)
             frm.btnOpen0.PerformClick()
             Pump()
             ClickBar(frm, "Save")
@@ -151,12 +134,12 @@ Public Class ChartTests
         Try
             Dim sPage = Path.Combine(gsSystemPath, "Contents", "HTML", "Chart.htm")
             File.Delete(sPage)
-            bPreviewShown = False
+            Dim lstPreview = ClosePreviewWhenShown()
 
             ClickBar(frm, "Print")
 
             Assert.Contains("Body Measurements: Sample_Chart", File.ReadAllText(sPage))
-            Assert.True(bPreviewShown)
+            Assert.NotEmpty(lstPreview)
             Assert.Equal(DevExpress.Drawing.Printing.DXPaperKind.Letter, frm.rtfEdit.Document.Sections(0).Page.PaperKind)
             Assert.Empty(Messages)
         Finally

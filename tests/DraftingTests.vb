@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports CADEngine.NET
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraBars.Ribbon
@@ -13,32 +12,12 @@ Public Class DraftingTests
 
     Private Const Tol As Double = 0.0001
 
-    ''' <summary>Opens the designer from Home with the category button (1 Clothing, 2 Accessories, 3 Hats, 4 Applique).</summary>
-    Private Shared Function OpenDesigner(iCategory As Integer) As frmDesigner
-        Dim main = StartProgram()
-        AnswerMessages(0)
-        Dim welcome = MyProject.Forms.frmWelcome
-        welcome.MdiParent = main
-        welcome.Show()
-        Pump(50)
-        Dim btn = {welcome.btnClothing, welcome.btnBags, welcome.btnHats, welcome.btnApplique}(iCategory - 1)
-        btn.PerformClick()
-        Pump(100)
-        Return MyProject.Forms.frmDesigner
-    End Function
-
     ''' <summary>Home on the designer's toolbar closes the designer; Home is closed after it, leaving the main window as it was.</summary>
     Private Shared Sub CloseDesigner(d As frmDesigner)
-        If Not d.IsDisposed Then ClickBarItem(d.tbHome)
+        If Not d.IsDisposed Then ClickBarItem(d, d.tbHome)
         Pump(50)
         MyProject.Forms.frmWelcome.Dispose()
         Pump(50)
-    End Sub
-
-    ''' <summary>Clicks a bar item's button or menu entry, as the user does.</summary>
-    Private Shared Sub ClickBarItem(item As BarItem)
-        Dim f = GetType(BarItem).GetField("Shown", BindingFlags.NonPublic Or BindingFlags.Instance)
-        DirectCast(f.GetValue(item), List(Of ToolStripItem))(0).PerformClick()
     End Sub
 
     ''' <summary>Clicks the gallery item with this caption, as the user does.</summary>
@@ -49,7 +28,7 @@ Public Class DraftingTests
             Dim c = stack.Pop()
             Dim item = TryCast(c.Tag, GalleryItem)
             If TypeOf c Is CheckBox AndAlso item IsNot Nothing AndAlso item.Caption = sCaption Then
-                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+                ClickControl(c)
                 Exit Sub
             End If
             For Each ch As Control In c.Controls
@@ -127,7 +106,7 @@ Public Class DraftingTests
             Assert.Equal("TestGarment", d.CAD2.GetSymbolName(h))
             Assert.Empty(Messages)
 
-            ClickBarItem(d.tbHome)
+            ClickBarItem(d, d.tbHome)
             Assert.True(d.IsDisposed)
             Assert.True(MyProject.Forms.frmWelcome.Visible)
         Finally
@@ -180,7 +159,7 @@ Public Class DraftingTests
             udtStyle.Flap = False
 
             ' The Styles menu switches the gallery to another category and draws its first style.
-            ClickBarItem(d.btnHats)
+            ClickBarItem(d, d.btnHats)
             Assert.Equal(3, giAccessoryType)
             Assert.Equal(10, d.galleryStyle.Gallery.Groups(0).Items.Count)
             Assert.Equal("Sun Hat", udtStyle.StyleName)

@@ -6,40 +6,6 @@ Imports ZennoNo.My
 ''' </summary>
 Public Class FinishMoreTests
 
-    ''' <summary>Home › Clothing opens the designer; picking a style drafts it; Next opens Finish Patterns.</summary>
-    Private Function FinishPatterns(sStyle As String) As frmPrint
-        StartProgram()
-        AnswerMessages(0)
-        GarmentToolbars("tbHome")
-        Pump()
-        MyProject.Forms.frmWelcome.btnClothing.PerformClick()
-        Pump()
-        udtStyle.StyleName = sStyle
-        EnableControls()
-        Pump()
-        ClickBar(MyProject.Forms.frmDesigner, "Next")
-        Assert.True(MyProject.Forms.frmPrint.Visible)
-        Return MyProject.Forms.frmPrint
-    End Function
-
-    ''' <summary>Clicks the toolbar item showing sCaption on the form, as the user does.</summary>
-    Private Sub ClickBar(frm As Form, sCaption As String)
-        Dim oItem = AllItems(frm).FirstOrDefault(Function(i) i.Text = sCaption)
-        Assert.True(oItem IsNot Nothing, sCaption)
-        oItem.PerformClick()
-        Pump()
-    End Sub
-
-    Private Function AllItems(c As Control) As List(Of ToolStripItem)
-        Dim lst As New List(Of ToolStripItem)
-        Dim ts = TryCast(c, ToolStrip)
-        If ts IsNot Nothing Then lst.AddRange(ts.Items.Cast(Of ToolStripItem))
-        For Each child As Control In c.Controls
-            lst.AddRange(AllItems(child))
-        Next
-        Return lst
-    End Function
-
     ''' <summary>Runs body with a chart of the user's own (Rex) loaded, saved through the chart code.</summary>
     Private Sub WithUsersChart(body As Action)
         Dim udtSavedMeas = udtMeas
@@ -79,7 +45,7 @@ Public Class FinishMoreTests
                 For Each s In {sLas, sDocx, sPdf}
                     If File.Exists(s) Then File.Delete(s)
                 Next
-                Dim fp = FinishPatterns("Sweater")
+                Dim fp = FinishPatterns(1, "Sweater")
                 Messages.Clear()
                 ClickBar(fp, "Save")
 
@@ -108,7 +74,7 @@ Public Class FinishMoreTests
     Private Sub OpenImage(sFile As String)
         Using frm As New frmOpen
             frm.txtFileName.Text = sFile
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.btnOpen, {EventArgs.Empty})
+            ClickControl(frm.btnOpen)
         End Using
         Pump()
     End Sub
@@ -151,7 +117,7 @@ Public Class FinishMoreTests
             bmp.Save(sPng, Imaging.ImageFormat.Png)
             bmp.Save(sGif, Imaging.ImageFormat.Gif)
         End Using
-        Dim fp = FinishPatterns("Sweater")
+        Dim fp = FinishPatterns(1, "Sweater")
         Try
             Dim cad = fp.CADAll
             ' Open: only .png, .bmp and .jpg images are placed, at their size in inches.

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports ZennoNo
 Imports ZennoNo.My
 
@@ -9,82 +8,9 @@ Imports ZennoNo.My
 Public Class FinishTests
     Implements IDisposable
 
-    Private tmrPreview As Timer
-
     Public Sub Dispose() Implements IDisposable.Dispose
-        If tmrPreview IsNot Nothing Then tmrPreview.Stop()
+        StopClosingPreviews()
     End Sub
-
-    ''' <summary>
-    ''' Home › the style type's button opens the designer; picking a style in the gallery sets its
-    ''' name and drafts it (what Gallery_ItemClick does).
-    ''' </summary>
-    Private Function DraftStyle(iType As Integer, sStyle As String) As frmDesigner
-        StartProgram()
-        AnswerMessages(0)
-        GarmentToolbars("tbHome")
-        Pump()
-        Dim home = MyProject.Forms.frmWelcome
-        Dim btn = {home.btnClothing, home.btnBags, home.btnHats, home.btnApplique}.First(Function(b) CInt(b.Tag) = iType)
-        btn.PerformClick()
-        Pump()
-        udtStyle.StyleName = sStyle
-        EnableControls()
-        Pump()
-        Return MyProject.Forms.frmDesigner
-    End Function
-
-    ''' <summary>Clicks the toolbar or menu item showing sCaption on the form, as the user does.</summary>
-    Private Sub ClickBar(frm As Form, sCaption As String)
-        Dim oItem = AllItems(frm).FirstOrDefault(Function(i) i.Text = sCaption)
-        Assert.True(oItem IsNot Nothing, sCaption & " " & String.Join("|", Messages))
-        oItem.PerformClick()
-        Pump()
-    End Sub
-
-    Private Function AllItems(c As Control) As List(Of ToolStripItem)
-        Dim lst As New List(Of ToolStripItem)
-        Dim ts = TryCast(c, ToolStrip)
-        If ts IsNot Nothing Then
-            Dim stack As New Stack(Of ToolStripItem)(ts.Items.Cast(Of ToolStripItem))
-            Do While stack.Count > 0
-                Dim i = stack.Pop()
-                lst.Add(i)
-                Dim dd = TryCast(i, ToolStripDropDownItem)
-                If dd IsNot Nothing Then
-                    For Each s As ToolStripItem In dd.DropDownItems : stack.Push(s) : Next
-                End If
-            Loop
-        End If
-        For Each child As Control In c.Controls
-            lst.AddRange(AllItems(child))
-        Next
-        Return lst
-    End Function
-
-    ''' <summary>A left click on the drawing at the drawing point (x, y).</summary>
-    Private Sub ClickDrawing(cad As CADEngine.NET.CADControl, x As Double, y As Double)
-        Dim oMap = cad.GetType().GetMethod("ViewMap", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cad, Nothing)
-        Dim f = Function(n As String) CDbl(oMap.GetType().GetField(n).GetValue(oMap))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(x * f("A") + f("E")), CInt(y * f("D") + f("F")), 0)
-        For Each sName In {"OnMouseDown", "OnMouseUp"}
-            GetType(Control).GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cad, {e})
-        Next
-    End Sub
-
-    ''' <summary>Closes the print preview when it opens and keeps its title.</summary>
-    Private Function ClosePreviewWhenShown() As List(Of String)
-        Dim lstShown As New List(Of String)
-        tmrPreview = New Timer With {.Interval = 100}
-        Dim tmr = tmrPreview
-        AddHandler tmr.Tick, Sub()
-                                 For Each f In Application.OpenForms.OfType(Of DevExpress.XtraPrinting.Preview.PrintPreviewFormEx).ToList
-                                     If f.Visible Then lstShown.Add(f.Text) : f.Close()
-                                 Next
-                             End Sub
-        tmr.Start()
-        Return lstShown
-    End Function
 
     <Fact>
     Public Sub FullScreenShowsLengthOfSelectedPiece()
@@ -159,15 +85,6 @@ Public Class FinishTests
         udtStyle.Flap = False
         d.Dispose()
     End Sub
-
-    ''' <summary>Designer › Next opens Finish Patterns (frmPrint) with the style redrawn.</summary>
-    Private Function FinishPatterns(iType As Integer, sStyle As String) As frmPrint
-        Dim d = DraftStyle(iType, sStyle)
-        ClickBar(d, "Next")
-        Dim fp = MyProject.Forms.frmPrint
-        Assert.True(fp.Visible)
-        Return fp
-    End Function
 
     Private Function ContentsPath(ParamArray sParts() As String) As String
         Return Path.Combine({gsSystemPath, "Contents"}.Concat(sParts).ToArray)

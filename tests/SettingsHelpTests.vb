@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Reflection
 Imports ZennoNo
 Imports ZennoNo.My
 
@@ -15,9 +14,9 @@ Public Class SettingsHelpTests
         Dim frm = OpenSettingsFromHome(main)
         Try
             AnswerMessages(0)
-            RaiseClick(frm.optUnits1)
-            RaiseClick(frm.optLineWidth3)
-            RaiseClick(frm.optMarks1)
+            ClickControl(frm.optUnits1)
+            ClickControl(frm.optLineWidth3)
+            ClickControl(frm.optMarks1)
             frm.chkAllToBlack.Checked = True
             frm.cboFont.SelectedIndex = frm.cboFont.Properties.Items.Count - 1
             Dim sFont As String = frm.cboFont.Text
@@ -163,9 +162,9 @@ Public Class SettingsHelpTests
 
             ' Print shows the glossary entry in the print preview.
             help.tabAll.SelectedTabPage = help.tabAll.TabPages(4)
-            bClosePreview = True : iPreviewsClosed = 0
+            Dim lstPreview = ClosePreviewWhenShown()
             ClickBarItem(help, help.tbPrint)
-            Assert.Equal(1, iPreviewsClosed)
+            Assert.Equal(1, lstPreview.Count)
 
             ' Done saves the place and size; the next Help opens there.
             help.Location = New Point(30, 40)
@@ -178,7 +177,7 @@ Public Class SettingsHelpTests
             Assert.Equal(New Point(30, 40), help.Location)
             Assert.Equal(New Size(1000, 700), help.Size)
         Finally
-            bClosePreview = False
+            StopClosingPreviews()
             If Not help.IsDisposed Then help.Dispose()
         End Try
     End Sub
@@ -247,7 +246,7 @@ Public Class SettingsHelpTests
         Try
             AnswerMessages(0)
             Dim frm = OpenSettings(main)
-            RaiseClick(frm.optUnits1)
+            ClickControl(frm.optUnits1)
             ClickBarItem(frm, frm.btnSave)
             Assert.Equal(2.54, udtGlobal.dUnits)
             frm.Dispose()
@@ -257,7 +256,7 @@ Public Class SettingsHelpTests
             Assert.Equal(".5 1 1.5 2 2.5", String.Join(" ", frm.cboHeight.Properties.Items.Cast(Of Object).Select(Function(o) CDbl(o).ToString.TrimStart("0"c))))
             frm.cboHeight.SelectedIndex = 2
             Assert.Equal(1.5 / 2.54, udtText.TextHeight, 6)
-            RaiseClick(frm.optUnits0)
+            ClickControl(frm.optUnits0)
             ClickBarItem(frm, frm.btnSave)
             Assert.Equal(1.0, udtGlobal.dUnits)
             frm.Dispose()
@@ -330,24 +329,6 @@ Public Class SettingsHelpTests
         LoadSettings()
     End Sub
 
-    ''' <summary>A click on a check edit, as the mouse gives it.</summary>
-    Private Shared Sub RaiseClick(ctrl As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctrl, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Clicks the tool bar button that shows a bar item.</summary>
-    Private Shared Sub ClickBarItem(frm As Control, item As DevExpress.XtraBars.BarItem)
-        Dim ti = AllControls(frm).OfType(Of ToolStrip).SelectMany(Function(ts) ts.Items.Cast(Of ToolStripItem)).
-                 FirstOrDefault(Function(i) i.Text = item.Caption AndAlso i.Enabled)
-        Assert.True(ti IsNot Nothing, item.Caption & " is not enabled")
-        ti.PerformClick()
-        Pump()
-    End Sub
-
-    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
-    End Function
-
     Private Shared Function FindNode(nodes As TreeNodeCollection, sText As String) As TreeNode
         For Each n As TreeNode In nodes
             If n.Text = sText Then Return n
@@ -366,12 +347,10 @@ Public Class SettingsHelpTests
     End Function
 
     ' A timer for the modal windows the test cannot answer through AnswerMessages: the second
-    ' (OK) box after a Yes, the print preview and the support ticket.
+    ' (OK) box after a Yes and the support ticket.
     Private Shared WithEvents tmrModal As New Timer With {.Interval = 50, .Enabled = True}
     Private Shared bAnswerOK As Boolean = False
-    Private Shared bClosePreview As Boolean = False
     Private Shared bFillTicket As Boolean = False
-    Private Shared iPreviewsClosed As Integer = 0
 
     Private Shared Sub tmrModal_Tick(sender As Object, e As EventArgs) Handles tmrModal.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
@@ -380,9 +359,6 @@ Public Class SettingsHelpTests
             If bAnswerOK AndAlso dlg IsNot Nothing AndAlso dlg.btn0.Visible Then
                 Messages.Add(dlg.lblInfo.Text)
                 dlg.btn0.PerformClick()
-            ElseIf bClosePreview AndAlso TypeOf f Is DevExpress.XtraPrinting.Preview.PrintPreviewFormEx Then
-                iPreviewsClosed += 1
-                f.Close()
             ElseIf bFillTicket AndAlso TypeOf f Is frmTechSupport Then
                 Dim t = DirectCast(f, frmTechSupport)
                 t.txtName.Text = "Ann Smith"

@@ -7,42 +7,6 @@ Imports ZennoNo.My
 ''' </summary>
 Public Class StandInUseTests
 
-    ''' <summary>Home › the type's button opens the designer with its default style drafted.</summary>
-    Private Function OpenDesigner(iType As Integer) As frmDesigner
-        StartProgram()
-        AnswerMessages(0)
-        GarmentToolbars("tbHome")
-        Pump()
-        Dim home = MyProject.Forms.frmWelcome
-        Dim btn = {home.btnClothing, home.btnBags, home.btnHats, home.btnApplique}.First(Function(b) CInt(b.Tag) = iType)
-        btn.PerformClick()
-        Pump()
-        Return MyProject.Forms.frmDesigner
-    End Function
-
-    ''' <summary>Clicks the toolbar or menu item showing sCaption on the form.</summary>
-    Private Sub ClickBar(frm As Control, sCaption As String)
-        Dim items As New Stack(Of ToolStripItem)
-        Dim stack As New Stack(Of Control)({frm})
-        Do While stack.Count > 0
-            Dim c = stack.Pop()
-            Dim ts = TryCast(c, ToolStrip)
-            If ts IsNot Nothing Then
-                For Each i As ToolStripItem In ts.Items : items.Push(i) : Next
-            End If
-            For Each child As Control In c.Controls : stack.Push(child) : Next
-        Loop
-        Do While items.Count > 0
-            Dim i = items.Pop()
-            If i.Text = sCaption Then i.PerformClick() : Pump() : Exit Sub
-            Dim dd = TryCast(i, ToolStripDropDownItem)
-            If dd IsNot Nothing Then
-                For Each s As ToolStripItem In dd.DropDownItems : items.Push(s) : Next
-            End If
-        Loop
-        Throw New InvalidOperationException("No bar item " & sCaption)
-    End Sub
-
     ''' <summary>Extents of the entities of one layer (or all, layer -1) of the drawing.</summary>
     Private Function LayerExtents(cad As CADEngine.NET.CADControl, lLayer As Long) As Double()
         Dim r = {Double.MaxValue, Double.MaxValue, Double.MinValue, Double.MinValue}

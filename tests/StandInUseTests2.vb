@@ -8,56 +8,6 @@ Imports ZennoNo.My
 ''' </summary>
 Public Class StandInUseTests2
 
-    ''' <summary>Home › Clothing, the Sweater drafted, Next: Finish Patterns.</summary>
-    Private Function FinishPatterns() As frmPrint
-        StartProgram()
-        AnswerMessages(0)
-        GarmentToolbars("tbHome")
-        Pump()
-        MyProject.Forms.frmWelcome.btnClothing.PerformClick()
-        Pump()
-        udtStyle.StyleName = "Sweater"
-        EnableControls()
-        Pump()
-        ClickBar(MyProject.Forms.frmDesigner, "Next")
-        Return MyProject.Forms.frmPrint
-    End Function
-
-    Private Sub ClickBar(c As Control, sCaption As String)
-        Dim items As New Stack(Of ToolStripItem)
-        Dim stack As New Stack(Of Control)({c})
-        Do While stack.Count > 0
-            Dim ctl = stack.Pop()
-            If TypeOf ctl Is ToolStrip Then
-                For Each i As ToolStripItem In DirectCast(ctl, ToolStrip).Items : items.Push(i) : Next
-            End If
-            For Each child As Control In ctl.Controls : stack.Push(child) : Next
-        Loop
-        Do While items.Count > 0
-            Dim i = items.Pop()
-            If i.Text = sCaption Then i.PerformClick() : Pump() : Exit Sub
-            If TypeOf i Is ToolStripDropDownItem Then
-                For Each s As ToolStripItem In DirectCast(i, ToolStripDropDownItem).DropDownItems : items.Push(s) : Next
-            End If
-        Loop
-        Throw New InvalidOperationException("No bar item " & sCaption)
-    End Sub
-
-    ''' <summary>The user's click on a control (check boxes and radio edits have no PerformClick).</summary>
-    Private Sub ClickControl(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>A left click on the drawing at the drawing point (x, y).</summary>
-    Private Sub ClickDrawing(cad As CADEngine.NET.CADControl, x As Double, y As Double)
-        Dim oMap = cad.GetType().GetMethod("ViewMap", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cad, Nothing)
-        Dim f = Function(n As String) CDbl(oMap.GetType().GetField(n).GetValue(oMap))
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, CInt(x * f("A") + f("E")), CInt(y * f("D") + f("F")), 0)
-        For Each sName In {"OnMouseDown", "OnMouseUp"}
-            GetType(Control).GetMethod(sName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cad, {e})
-        Next
-    End Sub
-
     Private Sub PressKey(cad As CADEngine.NET.CADControl, k As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cad, {New KeyEventArgs(k)})
         Pump()
@@ -79,7 +29,7 @@ Public Class StandInUseTests2
 
     <Fact>
     Public Sub ScaleDockerGrowsAndShrinksTheSelectedImageAboutItsCentre()
-        Dim fp = FinishPatterns()
+        Dim fp = FinishPatterns(1, "Sweater")
         Dim dk As frmDocker = Nothing
         Try
             ' What Open Image places: a 2 x 2 image, here away from the pieces; a click inside picks it.
@@ -118,7 +68,7 @@ Public Class StandInUseTests2
 
     <Fact>
     Public Sub ImageOnTheLayoutIsPickedInsideAndErasedWithTheDeleteKey()
-        Dim fp = FinishPatterns()
+        Dim fp = FinishPatterns(1, "Sweater")
         Dim udtGlobalBefore = udtGlobal, udtStyleBefore = udtStyle
         udtLayout = New modStructures.NewLayoutSettings
         gbLayoutSet = False
