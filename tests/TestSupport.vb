@@ -21,6 +21,9 @@ Friend Module TestSupport
     Friend Function StartProgram() As frmMain
         If Not bStarted Then
             bStarted = True
+            ' Mono's file dialog starts in the folder it remembers from an earlier run; once that
+            ' folder is gone it refuses every file, so the tests start it afresh.
+            File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "mwf_config"))
             File.Copy(Path.Combine(gsSystemPath, "Pristine", "WTPetsCharts.sdf"),
                       Path.Combine(gsSystemPath, "Databases", "WTPetsCharts.sdf"), True)
             AnswerMessages(0)
