@@ -148,16 +148,8 @@ Namespace CADEngine.NET
             mCurLayer = CInt(lLayer)
         End Sub
 
-        ''' <summary>Handle -1 sets the layer for new entities, otherwise the entity's layer.</summary>
         Public Sub SetLayer(lHandle As Long, lLayer As Long)
-            If lHandle = -1 Then
-                mCurLayer = CInt(lLayer)
-            Else
-                Dim e = GetEnt(lHandle)
-                If e Is Nothing Then Exit Sub
-                e.Layer = CInt(lLayer)
-                Modified()
-            End If
+            SetValue(lHandle, Sub() mCurLayer = CInt(lLayer), Sub(e) e.Layer = CInt(lLayer))
         End Sub
 
         Public Sub SetColor(lColor As Color)
@@ -165,56 +157,36 @@ Namespace CADEngine.NET
         End Sub
 
         Public Sub SetColor(lHandle As Long, lColor As Color)
-            If lHandle = -1 Then
-                mCurColor = lColor
-            Else
-                Dim e = GetEnt(lHandle)
-                If e Is Nothing Then Exit Sub
-                e.Color = lColor
-                Modified()
-            End If
+            SetValue(lHandle, Sub() mCurColor = lColor, Sub(e) e.Color = lColor)
         End Sub
 
         Public Sub SetLineType(lHandle As Long, lLineType As Integer)
-            If lHandle = -1 Then
-                mCurLineType = lLineType
-            Else
-                Dim e = GetEnt(lHandle)
-                If e Is Nothing Then Exit Sub
-                e.LineType = lLineType
-                Modified()
-            End If
+            SetValue(lHandle, Sub() mCurLineType = lLineType, Sub(e) e.LineType = lLineType)
         End Sub
 
         Public Sub SetLineWidth(lHandle As Long, lWidth As Integer)
-            If lHandle = -1 Then
-                mCurLineWidth = lWidth
-            Else
-                Dim e = GetEnt(lHandle)
-                If e Is Nothing Then Exit Sub
-                e.LineWidth = lWidth
-                Modified()
-            End If
+            SetValue(lHandle, Sub() mCurLineWidth = lWidth, Sub(e) e.LineWidth = lWidth)
         End Sub
 
         Public Sub SetTextHeight(lHandle As Long, dHeight As Double)
-            If lHandle = -1 Then
-                mCurTextHeight = dHeight
-            Else
-                Dim e = GetEnt(lHandle)
-                If e Is Nothing OrElse e.Kind <> KText Then Exit Sub
-                e.TextHeight = dHeight
-                Modified()
-            End If
+            SetValue(lHandle, Sub() mCurTextHeight = dHeight, Sub(e) e.TextHeight = dHeight, True)
         End Sub
 
         Public Sub SetTextAngle(lHandle As Long, dAngle As Double)
+            SetValue(lHandle, Sub() mCurTextAngle = dAngle, Sub(e) e.Angle = dAngle, True)
+        End Sub
+
+        ''' <summary>
+        ''' Handle -1 sets the value for new entities, otherwise the entity's own (a text's only, for
+        ''' the text settings).
+        ''' </summary>
+        Private Sub SetValue(lHandle As Long, setCurrent As Action, setEntity As Action(Of Ent), Optional bTextOnly As Boolean = False)
             If lHandle = -1 Then
-                mCurTextAngle = dAngle
+                setCurrent()
             Else
                 Dim e = GetEnt(lHandle)
-                If e Is Nothing OrElse e.Kind <> KText Then Exit Sub
-                e.Angle = dAngle
+                If e Is Nothing OrElse (bTextOnly AndAlso e.Kind <> KText) Then Exit Sub
+                setEntity(e)
                 Modified()
             End If
         End Sub

@@ -344,6 +344,17 @@ Namespace DevExpress.Utils
         End Sub
     End Class
 
+    ''' <summary>The collections the designers fill with AddRange.</summary>
+    Public Class ItemCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
+
+        Public Sub AddRange(items As T())
+            For Each item As T In items
+                Add(item)
+            Next
+        End Sub
+    End Class
+
 End Namespace
 
 Namespace DevExpress.Utils.Drawing

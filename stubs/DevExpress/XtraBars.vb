@@ -120,13 +120,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class LinkPersistInfoCollection
-        Inherits System.Collections.ObjectModel.Collection(Of LinkPersistInfo)
-
-        Public Sub AddRange(infos As LinkPersistInfo())
-            For Each i As LinkPersistInfo In infos
-                Add(i)
-            Next
-        End Sub
+        Inherits Global.DevExpress.Utils.ItemCollection(Of LinkPersistInfo)
     End Class
 
     Public Class BarManagerCategory
@@ -535,43 +529,19 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarCollection
-        Inherits System.Collections.ObjectModel.Collection(Of Bar)
-
-        Public Sub AddRange(bars As Bar())
-            For Each b As Bar In bars
-                Add(b)
-            Next
-        End Sub
+        Inherits Global.DevExpress.Utils.ItemCollection(Of Bar)
     End Class
 
     Public Class BarItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of BarItem)
-
-        Public Sub AddRange(items As BarItem())
-            For Each i As BarItem In items
-                Add(i)
-            Next
-        End Sub
+        Inherits Global.DevExpress.Utils.ItemCollection(Of BarItem)
     End Class
 
     Public Class BarManagerCategoryCollection
-        Inherits System.Collections.ObjectModel.Collection(Of BarManagerCategory)
-
-        Public Sub AddRange(categories As BarManagerCategory())
-            For Each c As BarManagerCategory In categories
-                Add(c)
-            Next
-        End Sub
+        Inherits Global.DevExpress.Utils.ItemCollection(Of BarManagerCategory)
     End Class
 
     Public Class RepositoryItemCollection
-        Inherits System.Collections.ObjectModel.Collection(Of Global.DevExpress.XtraEditors.Repository.RepositoryItem)
-
-        Public Sub AddRange(items As Global.DevExpress.XtraEditors.Repository.RepositoryItem())
-            For Each i As Global.DevExpress.XtraEditors.Repository.RepositoryItem In items
-                Add(i)
-            Next
-        End Sub
+        Inherits Global.DevExpress.Utils.ItemCollection(Of Global.DevExpress.XtraEditors.Repository.RepositoryItem)
     End Class
 
     Public Class BarManagerOptionsLayout

@@ -791,13 +791,7 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButtonCollection
-        Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
-
-        Public Sub AddRange(buttons As EditorButton())
-            For Each b As EditorButton In buttons
-                Add(b)
-            Next
-        End Sub
+        Inherits Global.DevExpress.Utils.ItemCollection(Of EditorButton)
     End Class
 
 End Namespace
