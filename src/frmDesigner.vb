@@ -169,6 +169,7 @@ Public Class frmDesigner
     If CInt(e.Item.Tag) <> giAccessoryType Then
       giAccessoryType = CInt(e.Item.Tag)
       sAccessoryType = GetAccessoryTypeForDesigner(giAccessoryType)
+      udtStyle.StyleType = giAccessoryType
       'Reset the style gallery using the new style type
       ResetStyles()
     End If

@@ -248,4 +248,29 @@ Public Class ChartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ValuesOfTheEarlierChartPickedAfterNewAreSaved()
+        Dim frm = OpenMeasure()
+        gbRetailMode = True
+        AnswerMessages(2)
+        Try
+            OpenFromList(frm, "Sample_Chart")
+            Dim sFLeg = frm.cmbFLegCir.Text, sBLeg = frm.cmbBLegCir.Text
+            ClickBar(frm, "New")
+            Assert.Equal("0", frm.cmbFLegCir.Text)
+            ' The user picks in two lists the items Sample_Chart had selected.
+            frm.cmbFLegCir.SelectedIndex = frm.cmbFLegCir.FindStringExact(sFLeg)
+            frm.cmbBLegCir.SelectedIndex = frm.cmbBLegCir.FindStringExact(sBLeg)
+            frm.txtChartName.Text = "Patch"
+            ClickBar(frm, "Save")
+
+            OpenFromList(frm, "Patch")
+            Assert.Equal({sFLeg, sBLeg}, {frm.cmbFLegCir.Text, frm.cmbBLegCir.Text})
+        Finally
+            udtMeas.PetName = "Patch"
+            DeleteMeasurementRecord()
+            CloseMeasure(frm)
+        End Try
+    End Sub
+
 End Class

@@ -281,6 +281,16 @@ Public Class DraftingTests
             Assert.Contains(">Round<", sHtml)
             Assert.Contains("DraftTest_Photo.png""alt=""brivomex.com"" width=""" & CStr(120 / 1.12) & """", sHtml)
             d.tabAll.SelectedTabPage = d.tabAll.TabPages(0)
+
+            ' A bag reached through Styles › Accessories has the bag settings and webbing lengths.
+            ClickBarItem(d, d.btnAccessories)
+            ClickGalleryItem(d.galleryStyle, "Backpack")
+            d.tabAll.SelectedTabPage = d.tabAll.TabPages(1)
+            Pump(50)
+            sHtml = File.ReadAllText(sFile)
+            Assert.Contains("Bag Depth:", sHtml)
+            Assert.Contains("Over Straps - Cut 2 Webbing:", sHtml)
+            d.tabAll.SelectedTabPage = d.tabAll.TabPages(0)
         Finally
             CloseDesigner(d)
             udtMeas.Photo = sSavedPhoto

@@ -594,6 +594,28 @@ Namespace DevExpress.XtraEditors
                 Return MyBase.Items
             End Get
         End Property
+
+        Private _followingText As Boolean
+
+        ' As in DevExpress's editor, text that no item holds leaves nothing selected, so picking
+        ' any item afterwards is a change; the selection follows the text without raising one.
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                If SelectedIndex >= 0 AndAlso FindStringExact(value) < 0 Then
+                    _followingText = True
+                    SelectedIndex = -1
+                    _followingText = False
+                End If
+                MyBase.Text = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            If Not _followingText Then MyBase.OnSelectedIndexChanged(e)
+        End Sub
     End Class
 
     ''' <summary>A one-line text editor.</summary>

@@ -1,7 +1,6 @@
 ' Stand-in for System.Data.SqlServerCe.SqlCeCommand, SqlCeParameter and SqlCeParameterCollection
 ' (SQL Server Compact), handing on to SQLite (Mono.Data.Sqlite).
 Imports System.Collections.Generic
-Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Namespace System.Data.SqlServerCe
@@ -62,7 +61,7 @@ Namespace System.Data.SqlServerCe
             If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then
                 Throw New InvalidOperationException("The command needs an open connection.")
             End If
-            Dim c As New SqliteCommand(Translate(CommandText), Connection.Inner)
+            Dim c As New SqliteCommand(CommandText, Connection.Inner)
             For Each p As SqlCeParameter In Parameters.Items
                 c.Parameters.Add(New SqliteParameter(p.ParameterName, If(p.Value, DBNull.Value)))
             Next
@@ -71,15 +70,6 @@ Namespace System.Data.SqlServerCe
 
         Friend Shared Function Wrap(ex As SqliteException) As SqlCeException
             Return New SqlCeException(ex.Message, ex)
-        End Function
-
-        ' SQLite has no INFORMATION_SCHEMA; its table list comes from sqlite_master, with the
-        ' table name in column 2 as there.
-        Private Shared Function Translate(sql As String) As String
-            If Regex.IsMatch(If(sql, ""), "^\s*SELECT\s+\*\s+FROM\s+INFORMATION_SCHEMA\.tables\s*$", RegexOptions.IgnoreCase) Then
-                Return "SELECT NULL AS TABLE_CATALOG, NULL AS TABLE_SCHEMA, name AS TABLE_NAME, 'TABLE' AS TABLE_TYPE FROM sqlite_master WHERE type = 'table'"
-            End If
-            Return sql
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
