@@ -1010,12 +1010,12 @@ Module PetAccessories
         dpP1.X = udtSetting.Width
         dpP1.Y = udtSetting.Height
         AddLineBP(dpP0, dpP1)
+        LocateMid(dpP0, dpP1, P3)
         dpP0.X = udtSetting.Width / 2
         dpP0.Y = udtSetting.Height - 0.5
         dpP1.X = udtSetting.Width / 2
         dpP1.Y = 0.5
         DrawGrainline(dpP0, dpP1)
-        LocateMid(dpP0, dpP1, P3)
         TopNotch(P3)
         P3.X = P3.X + 0.25
         TopNotch(P3)
