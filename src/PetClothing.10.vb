@@ -148,8 +148,8 @@ Partial Module PetClothing
 
       AddLineBP(dpP0, dpP1)
 
-      dpGrain0.X = NeckLength / 2 : dpGrain0.Y = udtMeas.BodyLength * 0.65 - 0.5
-      dpGrain1.X = NeckLength / 2 : dpGrain1.Y = 0.5
+      dpGrain0.X = TackWidth : dpGrain0.Y = udtMeas.BodyLength * 0.65 - 0.5
+      dpGrain1.X = TackWidth : dpGrain1.Y = 0.5
       DrawGrainline(dpGrain0, dpGrain1)
 
       dpP0.X = 0 : dpP0.Y = 0.5
