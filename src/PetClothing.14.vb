@@ -46,9 +46,9 @@ Partial Module PetClothing
 
         dpP0.x = 0
         dpP0.y = 0
-        ' This three-point arc passes 2 below the base at one third of the width. The back piece's
-        ' arc at 105 passes through the centre instead.
-        dpP1.x = udtSetting.Width / 3
+        ' This three-point arc passes 2 below the base at the centre of the width. The back piece's
+        ' arc at 105 passes through the centre as well.
+        dpP1.x = udtSetting.Width / 2
         dpP1.y = -2
         dpP2.x = udtSetting.Width
         dpP2.y = 0
