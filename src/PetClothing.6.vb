@@ -92,7 +92,7 @@ Partial Module PetClothing
         dpP1.Y = LegCenter.Y
         dpP2.X = LegCenter.X
         dpP2.Y = LegCenter.Y - 0.25
-        AddArcBP(dpP0, LegCenter, dpP2)
+        AddArcBP(dpP0, dpP1, dpP2)
         'tummy line
         dpP0.X = LegCenter.X
         dpP0.Y = LegCenter.Y - 0.25
