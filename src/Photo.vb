@@ -13,7 +13,8 @@ Public Class Photo
         Dim sourceGraphics As Graphics = Graphics.FromImage(sourcePhoto)
         isourcePhoto.SetResolution(96, 96)
         sourceGraphics.InterpolationMode = InterpolationMode.HighQualityBicubic
-        sourceGraphics.DrawImage(sourcePhoto, 0, 0, newSize.Width, newSize.Height)
+        sourceGraphics.DrawImage(isourcePhoto, 0, 0, newSize.Width, newSize.Height)
+        sourceGraphics.Dispose()
         Return sourcePhoto
     End Function
 
