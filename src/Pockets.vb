@@ -811,7 +811,7 @@ Module Pockets
         dpP0.Y = udtSetting.PocketHeight
         dpP1.X = udtSetting.PocketWidth + 3
         dpP1.Y = udtSetting.PocketHeight
-        Call AddLineBP(dpP0, dpP1)
+        Call DrawMarkings(dpP0, dpP1)
         '***Top Right Angle Strip
         dpP0.X = udtSetting.PocketWidth + 3
         dpP0.Y = 0
@@ -1000,6 +1000,7 @@ Module Pockets
         '***Seams
         If udtSetting.SeamAll > 0 Then
             Call AddSeams(147, colLPocket, False)
+            Call AddSeams(151, colPocket2, False)
         End If
         '***Name Main Piece
         dpP0.X = udtSetting.PocketWidth / 2
