@@ -181,6 +181,7 @@ Friend Module Settings
             GeneralError(sProcName, ex)
         Finally
             ' Runs even when Open or the update fails.
+            oCmd.Dispose()
             oConn.Close()
         End Try
 
