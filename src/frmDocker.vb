@@ -133,7 +133,7 @@ Public Class frmDocker
 
     Private Sub cmdSZUp0_Click(sender As Object, e As EventArgs) Handles cmdSZUp0.Click
         Static dValue As Double
-        dValue = CDbl(txtSZ0.Text) + 1
+        dValue = If(IsNumeric(txtSZ0.Text), CDbl(txtSZ0.Text), 0) + 1
         txtSZ0.Text = dValue
     End Sub
 
@@ -162,7 +162,7 @@ Public Class frmDocker
 
     Private Sub cmdSZ1Up_Click(sender As Object, e As EventArgs) Handles cmdSZUp1.Click
         Static dValue As Double
-        dValue = CDbl(txtSZ1.Text) + 1
+        dValue = If(IsNumeric(txtSZ1.Text), CDbl(txtSZ1.Text), 0) + 1
         txtSZ1.Text = dValue
     End Sub
 
