@@ -184,7 +184,7 @@ Public Class frmMeasure
                 Exit Sub
             End If
 
-            If txtPetName.Text = "" Then
+            If Trim(txtPetName.Text) = "" Then
                 sMsg = "Please enter a chart name."
                 iResponse = CustomBox(sMsg, 1)
                 Exit Sub
