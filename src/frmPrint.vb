@@ -267,7 +267,13 @@ Public Class frmPrint
                     rtfEdit.ExportToPdf(sSummariesPath & sPatternName & ".pdf")
                 End If
 
-                sMsg = "Patterns and summary have been saved."
+                If Not bSaved Then
+                    sMsg = "The patterns could not be saved."
+                ElseIf Not File.Exists(sHTMLSummary) Then
+                    sMsg = "The patterns have been saved, but the summary could not be created."
+                Else
+                    sMsg = "Patterns and summary have been saved."
+                End If
                 iResponse = CustomBox(sMsg, 1)
 
             Catch ex As Exception
