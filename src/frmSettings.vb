@@ -45,8 +45,8 @@ Public Class frmSettings
             End If
 
             If udtText.TextHeight <> 0 Then
-                cboHeight.Text = CDbl(udtText.TextHeight * udtGlobal.dUnits).ToString
                 cboHeight.Text = udtText.TextHeight.ToString
+                cboHeight.Text = CDbl(udtText.TextHeight * udtGlobal.dUnits).ToString
             Else
                 ' Zero height means unset: the box shows .2 for inches or .5 for centimeters, and
                 ' .2 is stored in either case.
@@ -92,8 +92,8 @@ Public Class frmSettings
             End If
 
             If udtText.TextHeight <> 0 Then
-                cboHeight.Text = CDbl(udtText.TextHeight * udtGlobal.dUnits).ToString
                 cboHeight.Text = udtText.TextHeight.ToString
+                cboHeight.Text = CDbl(udtText.TextHeight * udtGlobal.dUnits).ToString
             Else
                 Select Case udtGlobal.iUnits
                     Case 0
@@ -506,6 +506,7 @@ Public Class frmSettings
             End If
 
             btnSave.Enabled = False
+            btnDownload.Enabled = False
             btnBackUp.Enabled = False
             btnLock.Enabled = True
         End If
