@@ -52,7 +52,8 @@ Public Class frmYCOpen
             Call gActiveCAD.ClearDrawing()
             Call gActiveCAD.RedrawTool()
 
-            bReturnVal = gActiveCAD.LoadLAS(udtGlobal.LastSavePath & sLayoutName)
+            bReturnVal = gActiveCAD.LoadLAS(gsSystemPath & "\Layouts\" & sLayoutName)
+            udtLayout.OpenedExisting = bReturnVal
 
             If bReturnVal = True Then
                 frmYardage.lblCurrLengthIns.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
@@ -101,9 +102,8 @@ Public Class frmYCOpen
                 frmYardage.btnCalculate.Enabled = gbLayoutSet
 
             End If
-            ' These run whether or not LoadLAS succeeded.
+            ' This runs whether or not LoadLAS succeeded.
             frmYardage.sbDrawingName.Caption = "Drawing Name: " & udtGlobal.LayoutName
-            udtLayout.OpenedExisting = True
         Else
             sMsg = "This program is running in evaluation mode.  Opening layouts has been disabled."
             iResponse = CustomBox(sMsg, 1)
