@@ -364,6 +364,13 @@ Public Class frmYardage
         ElseIf gbLayoutSet And Not gbStyleSaved Then
             sMsg = "Current layout has not been saved.  Save layout?"
             iResponse = CustomBox(sMsg, 3)
+            Select Case iResponse
+                Case 2
+                    Call SaveMenu_Click(sender, e)
+                Case 1
+                Case Else
+                    Exit Sub
+            End Select
             Call EraseWalls()
             If Not CheckForAllBlocksYC() Then
                 frmYCSetup.ShowDialog()
