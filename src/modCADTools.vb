@@ -65,14 +65,12 @@ Module modCADTools
             bRet = gActiveCAD.FirstSelected(lEHandle)
             Do While (bRet)
                 If gActiveCAD.IsAnythingSelected Then
-                    bRet = gActiveCAD.FirstSelected(lEHandle)
                     lKind = gActiveCAD.GetKind(lEHandle)
                     ' Only kind 125 entities are rotated, each about its own computed center.
                     If lKind = 125 Then
                         bRet = gActiveCAD.ComputeCenter(lEHandle, gdpP0.X, gdpP0.Y)
                         RotateSelectedBP(gdpP0, dRotAngle)
-                        ' The whole selection has turned, and FirstSelected above would find the
-                        ' same image again, so the walk ends here.
+                        ' The whole selection has turned once, so the walk ends here.
                         Exit Do
                     End If
                 End If
@@ -125,12 +123,11 @@ Module modCADTools
         Try
             If gActiveCAD.IsAnythingSelected() Then
                 lCount = gActiveCAD.GetSelectionCount()
+                bRet = gActiveCAD.FirstSelected(lEHandle)
                 For lCtr = 0 To lCount - 1
-                    bRet = gActiveCAD.FirstSelected(lEHandle)
                     lKind = gActiveCAD.GetKind(lEHandle)
                     If lKind <> 125 Then
                         gActiveCAD.SetSelected(lEHandle, False)
-                        EmbCheckForSelected = False
                     Else
                         EmbCheckForSelected = True
                     End If
