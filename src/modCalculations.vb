@@ -129,7 +129,7 @@ Module modCalculations
         Try
             ' Unsigned angle 0..pi between vectors u and v; a zero-length vector gives a
             ' non-finite result.
-            Angle = modCalculations.ARCCOS(DOTPROD(u1, u2, v1, v2) / Length(u1, u2) / Length(v1, v2))
+            Angle = modCalculations.ARCCOS(Math.Max(-1.0, Math.Min(1.0, DOTPROD(u1, u2, v1, v2) / Length(u1, u2) / Length(v1, v2))))
 
             Angle = Angle
         Catch ex As Exception
@@ -152,11 +152,11 @@ Module modCalculations
             ' product and dY their cross product.
             dX = dX1 * dX2 + dY1 * dY2
             dY = dX1 * dY2 - dY1 * dX2
-            ' Math.Atan only covers -pi/2..pi/2, so angles past 90 degrees fold back: 135 degrees
-            ' comes out as -45. The result is positive when dpP2 is counterclockwise of dpP1. A
-            ' zero dot product gives ±pi/2; a zero-length vector gives NaN. Example: (0,0), (1,0),
+            ' Math.Atan2 keeps the quadrant, so the result covers -pi..pi: 135 degrees comes out
+            ' as 3pi/4. The result is positive when dpP2 is counterclockwise of dpP1. A
+            ' zero dot product gives ±pi/2; a zero-length vector gives 0. Example: (0,0), (1,0),
             ' (1,1) gives pi/4.
-            CalcAngle = Math.Atan(dY / dX) '- returns radians
+            CalcAngle = Math.Atan2(dY, dX) '- returns radians
         Catch ex As Exception
             modErrorCodes.GeneralError(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         End Try
