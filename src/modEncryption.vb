@@ -31,7 +31,7 @@ Module modEncryption
 
         'Convert the string into byte array
         vstrTextToBeEncrypted = StripNullCharacters(vstrTextToBeEncrypted)
-        bytValue = System.Text.Encoding.ASCII.GetBytes(vstrTextToBeEncrypted.ToCharArray)
+        bytValue = System.Text.Encoding.UTF8.GetBytes(vstrTextToBeEncrypted.ToCharArray)
         ' Set the length of the key
         '
         intLength = Len(vstrEncryptionKey)
@@ -143,18 +143,18 @@ Module modEncryption
 
             '   Read the data out of the crypto stream
             csDecrypt.Read(bytTmp, 0, bytTmp.Length)
-            csDecrypt.FlushFinalBlock()
+            If Not csDecrypt.HasFlushedFinalBlock Then csDecrypt.FlushFinalBlock()
 
             ' Clean up the streams.
             msDecrypt.Close()
             csDecrypt.Close()
 
         Catch
-
+            Throw
         End Try
 
         ' Convert the byte array back into a string.
-        strRet = StripNullCharacters(System.Text.Encoding.ASCII.GetString(bytTmp))
+        strRet = StripNullCharacters(System.Text.Encoding.UTF8.GetString(bytTmp))
         Return strRet
 
     End Function
@@ -167,7 +167,7 @@ Module modEncryption
         Dim strTemp As String = vstrStringWithNulls
 
         Do While intLocationOfNull > 0
-            intLocationOfNull = InStr(intLocationOfNull, vstrStringWithNulls, vbNullChar)
+            intLocationOfNull = InStr(intLocationOfNull, strTemp, vbNullChar)
             If intLocationOfNull > 0 Then
                 ' Once you find the null, remove it and
                 '
