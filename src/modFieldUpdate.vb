@@ -82,11 +82,12 @@ Module modFieldUpdate
     Private Sub UpgradeDB(sFileName As String)
 
         Try
-            Dim se = New SqlCeEngine(sFileName)
+            Using se As New SqlCeEngine(sFileName)
 
-            ' The same connection string serves as both source and destination. Errors are logged
-            ' without a dialog.
-            se.Upgrade(sFileName)
+                ' The same connection string serves as both source and destination. Errors are logged
+                ' without a dialog.
+                se.Upgrade(sFileName)
+            End Using
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralErrorNoDialog(sProcName, ex)

@@ -3,6 +3,7 @@
 Namespace System.Data.SqlServerCe
 
     Public Class SqlCeEngine
+        Implements IDisposable
 
         Private ReadOnly msConnectionString As String
 
@@ -14,6 +15,10 @@ Namespace System.Data.SqlServerCe
         ' are SQLite files, which any SQLite version opens as they are: there is nothing to
         ' upgrade, so this does nothing (and the stand-in never raises the error that leads here).
         Public Sub Upgrade(destConnectionString As String)
+        End Sub
+
+        ' Nothing is held open between calls, so there is nothing to release.
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
     End Class
