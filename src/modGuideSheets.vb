@@ -115,6 +115,7 @@ Module modGuideSheets
             sBodyText &= "<tr>" & vbNewLine
             sBodyText &= "<td align=""center"" colspan=""1"">" & vbNewLine
             sBodyText = sBodyText & "<div><img src=""" & sFileName & """" & " width=""" & oBitMap.Width & """" & " height=""" & oBitMap.Height & """" & " /></div>" & vbNewLine
+            oBitMap.Dispose()
             sBodyText &= "</td>" & vbNewLine
         End If
         sBodyText &= "</tr>" & vbNewLine
@@ -135,6 +136,7 @@ Module modGuideSheets
             sBodyText &= "<tr>" & vbNewLine
             sBodyText &= "<td colspan=""3"">" & vbNewLine
             sBodyText = sBodyText & "<div><img src=""" & sImageName & """" & "class=""center""alt=""" & Chr(34) & " width=""" & oBitMap.Width & """" & " height=""" & oBitMap.Height & """" & " /></div>" & vbNewLine
+            oBitMap.Dispose()
             sBodyText &= "</td>" & vbNewLine
             sBodyText &= "</tr>" & vbNewLine
         End If
