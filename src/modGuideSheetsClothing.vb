@@ -84,7 +84,7 @@ Module modGuideSheetsClothing
         ' HTML.
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""" & "class=""center""" & "alt=""""""" & " /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""" & " class=""center""" & " alt=""""" & " /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
         sBodyText = sBodyText & "<tr>" & vbCrLf
@@ -164,7 +164,7 @@ Module modGuideSheetsClothing
     Friend Sub GuideSheetTeeShirt(ByRef sBodyText As String)
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""" & "class=""center""" & "alt=""""""" & " /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""" & " class=""center""" & " alt=""""" & " /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
         sBodyText = sBodyText & "<tr>" & vbCrLf
@@ -232,7 +232,7 @@ Module modGuideSheetsClothing
     Friend Sub GuideSheetTank(ByRef sBodyText As String)
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""" & "class=""center""" & "alt=""""""" & " /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""" & " class=""center""" & " alt=""""" & " /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
         sBodyText = sBodyText & "<tr>" & vbCrLf
