@@ -75,7 +75,7 @@ Friend Module modGuideSheetsHats
     Friend Sub GuideSheetRainHat(ByRef sBodyText As String)
         sBodyText &= "<tr>" & vbCrLf
         sBodyText &= "<td colspan=""3"">" & vbCrLf
-        sBodyText &= "<div><img src=""images/grdGreenLg.png""" & "class=""center""" & "alt=""""" & """ /></div>" & vbCrLf
+        sBodyText &= "<div><img src=""images/grdGreenLg.png""" & " class=""center""" & " alt=""""" & " /></div>" & vbCrLf
         sBodyText &= "</td>" & vbCrLf
         sBodyText &= "</tr>" & vbCrLf
         sBodyText &= "<tr>" & vbCrLf
