@@ -113,6 +113,8 @@ Module modGuideSheetsPockets
 
             Case "Gathered"
 
+                bFlatPocket = True
+
                 bGatheredPocket = True
 
             Case "Gusset"
@@ -124,6 +126,8 @@ Module modGuideSheetsPockets
             ' Both flags are set, so the flat sheet and then the lined sheet are appended for this
             ' style.
             Case "Hoodie"
+
+                bHoodiePocket = True
 
                 bLinedPocket = True
 
