@@ -1052,7 +1052,7 @@ Module modHatsCode
         gActiveCAD.SetColor(-1, colSeams)
         With dpP0
             .X = 0
-            .Y = CRadius * -1
+            .Y = 0
         End With
         With dpP1
             .X = 0
@@ -1079,13 +1079,13 @@ Module modHatsCode
             End With
             With dpP1
                 .X = 0
-                .Y = (CRadius + udtSetting.SeamAll) * -1
+                .Y = (CRadius - udtSetting.SeamAll) * -1
             End With
             AddCircleBP(dpP0, dpP1)
             gActiveCAD.SetColor(-1, colUBack)
             With dpP0
                 .X = 0
-                .Y = CRadius * -1
+                .Y = 0
             End With
             With dpP1
                 .X = 0
@@ -1131,9 +1131,9 @@ Module modHatsCode
             .Y = 0
         End With
         AddLineBP(dpP0, dpP1)
-        CircleMarking(dpP1)
         bReturnVal = gActiveCAD.Last(glEHandle0)
         SetNumCopiesXData(glEHandle0, 5)
+        CircleMarking(dpP1)
 
         ' The sides flare out by a third of the base width, at half the base width up, before
         ' curving to the apex.
@@ -1450,9 +1450,9 @@ Module modHatsCode
             .Y = udtSetting.Circum / 2
         End With
         AddCircleBP(dpP0, dpP1)
-        CircleMarking(dpP1)
         bReturnVal = gActiveCAD.Last(glEHandle0)
         SetDoNotCopyXData(glEHandle0)
+        CircleMarking(dpP1)
         With dpP0
             .X = udtSetting.Circum * -1
             .Y = udtSetting.Circum / 2
@@ -1621,7 +1621,7 @@ Module modHatsCode
         End With
         AddLineBP(dpP0, dpP1)
         bReturnVal = gActiveCAD.Last(glEHandle0)
-        SetNumCopiesXData(glEHandle0, 6)
+        SetNumCopiesXData(glEHandle0, 5)
         With dpP0
             .X = CrownWidth / 2
             .Y = 0.5
@@ -1953,6 +1953,8 @@ Module modHatsCode
                 .Y = CRadius + udtSetting.SeamAll
             End With
             AddCircleBP(dpP0, dpP1)
+            bReturnVal = gActiveCAD.Last(glEHandle0)
+            gActiveCAD.SetColor(glEHandle0, colSeams)
         End If
 
         With dpP0
