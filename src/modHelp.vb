@@ -729,6 +729,7 @@ Module modHelp
                 sBodyText += "<li>The display of the Construction Points can be turned off and on under the Utilities menu.</li>" & vbCrLf
                 sBodyText += "<div>&nbsp;</div>" & vbCrLf
                 sBodyText += "</ul>" & vbCrLf
+                If sImageName <> "" Then Call PlaceHelpImageBelow(sImageName, sCaption)
 
             Case "Layout Setup"
                 sBodyText += "<ul class=" & Chr(34) & "list-body" & Chr(34) & ">" & vbCrLf
@@ -816,7 +817,7 @@ Module modHelp
 
 
             Case "Open Layout"
-                sBodyText += "<divYou can open and edit or reprint existing layouts.></div>" & vbCrLf
+                sBodyText += "<div>You can open and edit or reprint existing layouts.</div>" & vbCrLf
                 sBodyText += "<div>&nbsp;</div>" & vbCrLf
                 sBodyText += "<div>To open an existing layout choose Yardage Calculator from the Home screen</div>" & vbCrLf
                 sBodyText += "<ul class=" & Chr(34) & "list-body" & Chr(34) & ">" & vbCrLf
@@ -1508,6 +1509,7 @@ Module modHelp
             ' and sized to its own pixel dimensions. The rule images stay relative to the output
             ' page.
             sBodyText += "<div><img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & "alt=" & Chr(34) & Chr(34) & " width=" & Chr(34) & HelpImage.Width & Chr(34) & " height=" & Chr(34) & HelpImage.Height & Chr(34) & " /></div>" & vbCrLf
+            HelpImage.Dispose()
             If sCaption <> "" Then
                 sBodyText += "<div>&nbsp;</div>" & vbCrLf
                 sBodyText += "<div class=" & Chr(34) & "textCenter txt-lg textBold" & Chr(34) & ">" & sCaption & "</div>" & vbCrLf
@@ -1671,6 +1673,7 @@ Module modHelp
             ' width and height attributes are the bitmap's own pixel size, so each screenshot is
             ' laid out at its native size.
             sBodyText += "<div><img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & "alt=" & Chr(34) & Chr(34) & " width=" & Chr(34) & HelpImage.Width & Chr(34) & " height=" & Chr(34) & HelpImage.Height & Chr(34) & " /></div>" & vbCrLf
+            HelpImage.Dispose()
 
             ' With an empty caption, neither the spacer nor the caption div is written, so the
             ' image row ends right after the picture.
@@ -1716,6 +1719,7 @@ Module modHelp
             ' becomes 700; the height becomes 350. With factor 1.5, a height of 601 gives 400.67,
             ' which becomes 401.
             sBodyText += "<div><img src=" & Chr(34) & sImageName & Chr(34) & "class=" & Chr(34) & "center" & Chr(34) & "alt=" & Chr(34) & Chr(34) & " width=" & Chr(34) & CInt(HelpImage.Width / dFactor) & Chr(34) & " height=" & Chr(34) & CInt(HelpImage.Height / dFactor) & Chr(34) & " /></div>" & vbCrLf
+            HelpImage.Dispose()
 
             sBodyText += "</td>" & vbCrLf
             sBodyText += "</tr>" & vbCrLf
