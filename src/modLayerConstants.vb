@@ -129,7 +129,7 @@ Module modLayerConstants
     Friend Const lySleeveShortBack As Integer = 127
     Friend Const lySleeveGusset As Integer = 128
     Friend Const lyFacingFront As Integer = 129
-    Friend Const lyFacingBack As Integer = 139
+    Friend Const lyFacingBack As Integer = 130
     Friend Const lyYFront As Integer = 131
     Friend Const lyYBack As Integer = 132
     Friend Const lyYSFront As Integer = 133
