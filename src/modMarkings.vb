@@ -1038,6 +1038,10 @@ ErrHandler:
                 bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dArcLength)
                 dPolyLineLength = 0
                 dLineLength = 0
+            Else
+                dLineLength = 0
+                dPolyLineLength = 0
+                dArcLength = 0
             End If
             dTotLength = dTotLength + dLineLength + dPolyLineLength + dArcLength
             bReturnVal = gActiveCAD.NextSelected(lCurrentEntity)
