@@ -40,7 +40,11 @@ Module modMeasuresPrint
             gActiveCAD.EnablePrintScale(True)
             gActiveCAD.EnableTileSelect(True)
             gActiveCAD.EnablePieceSelect(True)
-            gActiveCAD.SetPrintReferenceMarkStyle(udtPrint.PrintMarkStyle)
+            If udtPrint.PrintMarks Then
+                gActiveCAD.SetPrintReferenceMarkStyle(udtPrint.PrintMarkStyle)
+            Else
+                gActiveCAD.SetPrintReferenceMarkStyle(-1)
+            End If
             gActiveCAD.PrintFile(sPrintFileName)
 
             ' The temporary file is deleted only after a successful print; if an earlier step
