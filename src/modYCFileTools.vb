@@ -145,6 +145,7 @@ Module modYCFileTools
     Friend Sub ExitApplication()
 
         Dim bRetailMode As Boolean = True
+        Dim bStayOpen As Boolean = False
 
         Try
             'make sure the user is registered
@@ -171,11 +172,13 @@ Module modYCFileTools
                                     gActiveCAD.PurgeErased()
                                     gActiveCAD.UnloadUnusedSymbolDefinitions()
                                     SaveYCFile()
+                                    bStayOpen = gbDrawingHasChanged
                                 Case modConstants.MsgNo
                                     Settings.UpdateSettings()
                                     End
                                 Case Else
                                     glCurrUserTool = 0
+                                    bStayOpen = True
                                     Exit Sub
                             End Select
                         Else
@@ -193,7 +196,9 @@ Module modYCFileTools
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
             GeneralErrorNoDialog(sProcName, ex)
         Finally
-            End
+            If Not bStayOpen Then
+                End
+            End If
         End Try
 
     End Sub
@@ -264,26 +269,39 @@ Module modYCFileTools
             ' gives 44.
             sFileName = sFileName & "_" & (CInt(udtLayout.FWidth * udtGlobal.dUnits)) & ".lyt"
         Else
-            ' An opened layout keeps its full stored name, and .lyt is appended to it.
-            sFileName = udtGlobal.LayoutName & ".lyt"
+            ' An opened layout keeps its stored name without the extension, and .lyt is appended to it.
+            sFileName = sFileName & ".lyt"
         End If
 
-        If System.IO.File.Exists(gsSystemPath & "\Layouts\" & sFileName) Then
+        Do While System.IO.File.Exists(gsSystemPath & "\Layouts\" & sFileName)
 
             sMsg = "This layout already exists.  Do you want to replace the existing layout?"
             iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNo)
 
             If iResponse = modConstants.MsgNo Then
-                ' The new name uses FWidth without dUnits or rounding. An empty answer gives a
-                ' name starting with "_".
+                ' The new name uses the width times dUnits, rounded by CInt. An empty answer
+                ' cancels the save.
                 sFileName = InputBox("Enter new name for layout.", udtGlobal.ProgramTitle)
-                sFileName = sFileName & "_" & udtLayout.FWidth & ".lyt"
+                If sFileName = "" Then
+                    glCurrUserTool = 0
+                    Exit Sub
+                End If
+                sFileName = sFileName & "_" & (CInt(udtLayout.FWidth * udtGlobal.dUnits)) & ".lyt"
+            Else
+                Exit Do
             End If
 
-        End If
+        Loop
 
         'Save the file
         bReturnVal = gActiveCAD.SaveLAS(gsSystemPath & "\Layouts\" & sFileName)
+
+        If Not bReturnVal Then
+            sMsg = sFileName & " could not be saved to Layouts folder."
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
+            glCurrUserTool = 0
+            Exit Sub
+        End If
 
         'Reset the title
         udtGlobal.LayoutName = sFileName
