@@ -189,9 +189,9 @@ Module modYardage
 
                 If udtLayout.SpreadType = 0 Then
 
-                    ' In this branch the top selvage line is drawn only when it is wider than the
-                    ' bottom one. The bottom line is drawn whenever it is above 0.
-                    If udtLayout.TopSelvage > 0.0# And udtLayout.TopSelvage > udtLayout.BottomSelvage Then
+                    ' In this branch the top selvage line is drawn whenever it is above 0. The
+                    ' bottom line is drawn whenever it is above 0.
+                    If udtLayout.TopSelvage > 0.0# Then
                         P0.X = 0.0#
                         P0.Y = -udtLayout.TopSelvage
                         P1.X = udtLayout.FLength
@@ -398,7 +398,7 @@ Module modYardage
 
                 Case 1 'Meters
                     sMsg = "Fabric Length: "
-                    TempLength = udtLayout.FLength * 2.5
+                    TempLength = udtLayout.FLength * udtGlobal.dUnits
                     TextString = sMsg & Math.Round(TempLength, 2) & " " & udtGlobal.sUnits
 
                     sMsg = "Fabric Length: "
