@@ -22,7 +22,7 @@ Module modGuideSheets
         sBodyText &= "<tr>" & vbNewLine
         sBodyText &= "<td colspan=""2"">" & vbNewLine
         sBodyText &= "<div class=""textHeader"">Guide Sheet: " & udtStyle.StyleName & "</div>" & vbNewLine
-        sBodyText &= "<div><img src=""images/grdBlueLg.png"" class=""center""alt=""" & Chr(34) & Chr(34) & " /></div>" & vbNewLine
+        sBodyText &= "<div><img src=""images/grdBlueLg.png"" class=""center"" alt=""" & Chr(34) & " /></div>" & vbNewLine
         sBodyText &= "</td>" & vbNewLine
         sBodyText &= "</tr>" & vbNewLine
         sBodyText &= "<tr>" & vbNewLine
@@ -69,7 +69,7 @@ Module modGuideSheets
         sBodyText &= "<table>" & vbNewLine
         sBodyText &= "<tr>" & vbNewLine
         sBodyText &= "<td>" & vbNewLine
-        sBodyText &= "<div><img src=""images/grdGrayLg.png"" class=""center""alt=""" & Chr(34) & Chr(34) & " /></div>" & vbNewLine
+        sBodyText &= "<div><img src=""images/grdGrayLg.png"" class=""center"" alt=""" & Chr(34) & " /></div>" & vbNewLine
         sBodyText &= "<div class=""textFooter"">Copyright: 1995-Present Bramble Lane Patterns, LLC.  All rights reserved.</div>" & vbNewLine
         sBodyText &= "<div class=""textFooter"">No part of this document may be reproduced or distributed in any form or format without the express written consent of</div>" & vbNewLine
         sBodyText &= "<div class=""textFooter"">Bramble Lane Patterns, LLC.</div>" & vbNewLine
@@ -102,7 +102,7 @@ Module modGuideSheets
         sFileName = gsSystemPath & "\Contents\HTML\Images\Style_Pic.png"
         sBodyText &= "<tr>" & vbNewLine
         sBodyText &= "<td colspan=""2"">" & vbNewLine
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center""alt=""" & Chr(34) & Chr(34) & " /></div>" & vbNewLine
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt=""" & Chr(34) & " /></div>" & vbNewLine
         sBodyText &= "</td>" & vbNewLine
         sBodyText &= "</tr>" & vbNewLine
         sBodyText &= "<tr>" & vbNewLine
@@ -130,12 +130,12 @@ Module modGuideSheets
             oBitMap = LoadImageFile(sImageName)
             sBodyText &= "<tr>" & vbNewLine
             sBodyText &= "<td colspan=""3"">" & vbNewLine
-            sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt=""" & Chr(34) & Chr(34) & " /></div>" & vbNewLine
+            sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt=""" & Chr(34) & " /></div>" & vbNewLine
             sBodyText &= "</td>" & vbNewLine
             sBodyText &= "</tr>" & vbNewLine
             sBodyText &= "<tr>" & vbNewLine
             sBodyText &= "<td colspan=""3"">" & vbNewLine
-            sBodyText = sBodyText & "<div><img src=""" & sImageName & """" & "class=""center""alt=""" & Chr(34) & " width=""" & oBitMap.Width & """" & " height=""" & oBitMap.Height & """" & " /></div>" & vbNewLine
+            sBodyText = sBodyText & "<div><img src=""" & sImageName & """" & " class=""center"" alt=""" & Chr(34) & " width=""" & oBitMap.Width & """" & " height=""" & oBitMap.Height & """" & " /></div>" & vbNewLine
             oBitMap.Dispose()
             sBodyText &= "</td>" & vbNewLine
             sBodyText &= "</tr>" & vbNewLine

@@ -208,7 +208,7 @@ Module modGuideSheetsPockets
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
         ' This src is relative to the generated HTML page. It is not built from sImagePath, which
         ' is a file-system path handed to PlaceImageBelow.
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt="""""" /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt="""" /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
 
@@ -430,7 +430,7 @@ Module modGuideSheetsPockets
 
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt="""""" /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt="""" /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
 
@@ -511,7 +511,7 @@ Module modGuideSheetsPockets
 
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt="""""" /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt="""" /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
 
@@ -579,7 +579,7 @@ Module modGuideSheetsPockets
 
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt="""""" /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt="""" /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
 
@@ -636,7 +636,7 @@ Module modGuideSheetsPockets
 
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt="""""" /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt="""" /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
 
@@ -705,7 +705,7 @@ Module modGuideSheetsPockets
 
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt="""""" /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt="""" /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
 
@@ -828,7 +828,7 @@ Module modGuideSheetsPockets
 
         sBodyText = sBodyText & "<tr>" & vbCrLf
         sBodyText = sBodyText & "<td colspan=""3"">" & vbCrLf
-        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png""class=""center""alt="""""" /></div>" & vbCrLf
+        sBodyText = sBodyText & "<div><img src=""images/grdGreenLg.png"" class=""center"" alt="""" /></div>" & vbCrLf
         sBodyText = sBodyText & "</td>" & vbCrLf
         sBodyText = sBodyText & "</tr>" & vbCrLf
 
