@@ -178,10 +178,12 @@ Public Class ChartTests
         Try
             EnterChart(frm, "", 12, "")
             ClickBar(frm, "Save")
+            EnterChart(frm, "   ", 12, "")
+            ClickBar(frm, "Save")
             EnterChart(frm, "My Sample Dog", 12, "")
             ClickBar(frm, "Save")
 
-            Assert.Equal({"Please enter a chart name.", "The sample measurement chart cannot be changed."}, Messages)
+            Assert.Equal({"Please enter a chart name.", "Please enter a chart name.", "The sample measurement chart cannot be changed."}, Messages)
             Assert.Equal({"Sample_Chart"}, Listed(frm))
         Finally
             CloseMeasure(frm)

@@ -299,6 +299,29 @@ Public Class DraftingTests
     End Sub
 
     <Fact>
+    Public Sub RainHatBrimCirclesShareTheHeadHoleCentreAndItsCuttingLineLiesInside()
+        Dim d = DraftStyle(3, "Rain Hat")
+        Try
+            Dim h As Long, x0, y0, x1, y1 As Double
+            Dim radii As New List(Of Double)
+            Dim bFound = d.CAD1.First(h)
+            Do While bFound
+                If d.CAD1.GetLayer(h) = 104 AndAlso d.CAD1.GetKind(h) = 3 Then
+                    d.CAD1.GetEntityExtents(h, x0, y0, x1, y1)
+                    Assert.Equal(0.0, (x0 + x1) / 2, 6)
+                    Assert.Equal(0.0, (y0 + y1) / 2, 6)
+                    radii.Add((x1 - x0) / 2)
+                End If
+                bFound = d.CAD1.Next(h)
+            Loop
+            Assert.Equal(4, radii.Count)
+            Assert.Equal(udtSetting.Circum / (2 * Math.PI) - udtSetting.SeamAll, radii.Min, 6)
+        Finally
+            CloseDesigner(d)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GeometryOfLinesAndArcs()
         Dim p0, p1, p2, p3, r As Point2d
         ' Half circle of radius 2 through (2,0), (0,2), (-2,0); the long way round through (0,-2) is 3/4.

@@ -72,6 +72,13 @@ Public Class FinishTests
         Assert.Contains(sPocket, sPage)
         Assert.Contains(sFlap, sPage)
         Assert.Contains("Bellows", sPocket)
+        ' Gathered and Hoodie pockets get their own steps too.
+        For Each sName In {"Gathered", "Hoodie"}
+            udtStyle.PocketName = sName
+            Dim sOther = ""
+            PocketGuideSheet(sOther)
+            Assert.Contains(">" & sName & " Pocket<", sOther)
+        Next
 
         Dim lstPreview = ClosePreviewWhenShown()
         gs.btnPrint.PerformClick()

@@ -256,6 +256,9 @@ Public Class SettingsHelpTests
             Assert.Equal(".5 1 1.5 2 2.5", String.Join(" ", frm.cboHeight.Properties.Items.Cast(Of Object).Select(Function(o) CDbl(o).ToString.TrimStart("0"c))))
             frm.cboHeight.SelectedIndex = 2
             Assert.Equal(1.5 / 2.54, udtText.TextHeight, 6)
+            frm.Dispose()
+            frm = OpenSettings(main)
+            Assert.Equal(1.5, CDbl(frm.cboHeight.Text), 6)
             ClickControl(frm.optUnits0)
             ClickBarItem(frm, frm.btnSave)
             Assert.Equal(1.0, udtGlobal.dUnits)

@@ -60,6 +60,11 @@ Public Class StandInUseTests2
             Assert.Equal("50", dk.txtSZ1.Text)
             dk.cmdSZApply.PerformClick()
             Assert.Equal({100.25, 100.25, 101.75, 101.75}, Extents(fp.CADAll, lImage))
+
+            ' An emptied box counts up from 0.
+            dk.txtSZ0.Text = ""
+            dk.cmdSZUp0.PerformClick()
+            Assert.Equal("1", dk.txtSZ0.Text)
         Finally
             If dk IsNot Nothing AndAlso Not dk.IsDisposed Then dk.Close()
             fp.Dispose()
