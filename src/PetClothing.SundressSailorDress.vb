@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Module PetClothing
-    '
-    ' PART 5
-    '
     '----------------------Local Variables-----------------------
     '----------------------Dart Info Local Variables-----------------------
 

@@ -3,8 +3,7 @@ Imports ZennoNo
 Imports ZennoNo.My
 
 ''' <summary>
-''' Settings, updates, back up, de-activation, help, glossary, support ticket and the Home screen
-''' (JOBS.md J2, J19 to J24).
+''' Settings, updates, back up, de-activation, help, glossary, support ticket and the Home screen.
 ''' </summary>
 Public Class SettingsHelpTests
 
