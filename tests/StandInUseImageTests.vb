@@ -6,7 +6,7 @@ Imports ZennoNo.My
 ''' An image placed on Finish Patterns: scaled through the Scale docker, and on the yardage layout
 ''' picked by a click inside it and erased with the Delete key.
 ''' </summary>
-Public Class StandInUseTests2
+Public Class StandInUseImageTests
 
     Private Sub PressKey(cad As CADEngine.NET.CADControl, k As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cad, {New KeyEventArgs(k)})
@@ -20,7 +20,7 @@ Public Class StandInUseTests2
     End Function
 
     Private Function ImagePath() As String
-        Dim sPng = Path.Combine(Path.GetTempPath(), "StandInUseTests2.png")
+        Dim sPng = Path.Combine(Path.GetTempPath(), "StandInUseImageTests.png")
         Using bmp As New Bitmap(96, 96)
             bmp.Save(sPng, Imaging.ImageFormat.Png)
         End Using
