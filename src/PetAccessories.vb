@@ -21,10 +21,10 @@ Module PetAccessories
 
     Friend Sub Harness()
         '--------------------------------------------------------------------------------------------------------
-        Dim SewingMargin, HRA, NecCir As Double
+        Dim CircumRadius, HRA, NecCir As Double
         ' Circum/(2π) is the radius of a circle whose circumference is Circum; Circum 12 gives
         ' about 1.91. Twice this value sets how far P2 sits left of and above the neck point.
-        SewingMargin = udtSetting.Circum / (2 * Math.PI)
+        CircumRadius = udtSetting.Circum / (2 * Math.PI)
         ' Line 1
         Dim P1, P2, P3, P4 As modStructures.Point2d
         ' P1 is bottom of the neck
@@ -34,12 +34,12 @@ Module PetAccessories
         P1.Y = udtSetting.Length
 
         '--------------------------------------------------------------------------------------------------------
-        ' Margin is circum/(2*pi)  SewingMargin
-        P2.X = -(SewingMargin * 2)
+        ' CircumRadius is circum/(2*pi)
+        P2.X = -(CircumRadius * 2)
         ' P2 sits two radii left of and two radii above the neck point. With Length 10 and a
         ' radius of 1.91, P2 is (-3.82, 13.82). P4 extends CollarWidth further left at the same
         ' height.
-        P2.Y = udtSetting.Length + (SewingMargin * 2)
+        P2.Y = udtSetting.Length + (CircumRadius * 2)
         P4.X = P2.X - udtSetting.CollarWidth
         P4.Y = P2.Y
         ' P3 lies on the baseline half the Width to the left of the fold at x = 0. The whole front
@@ -2624,11 +2624,11 @@ Module PetAccessories
         ' Print main pattern piece
         gActiveCAD.SetLayer(-1, 100)
         gActiveCAD.SetColor(-1, colUFront)
-        Dim SewingMargin, Circ As Double
+        Dim CircumDiameter, Circ As Double
         ' Circum/π is the diameter of a circle with circumference Circum; Circum 12 gives about
         ' 3.82. The bottom circle uses half of it as the distance from centre to edge point, so
         ' its edge length matches the tube width Circ.
-        SewingMargin = udtSetting.Circum / Math.PI
+        CircumDiameter = udtSetting.Circum / Math.PI
         Circ = udtSetting.Circum
         '--------------------------------------------------------------------------------------------------------
         ' Line 1
@@ -2708,32 +2708,32 @@ Module PetAccessories
         'Print Bottom pattern piece
         gActiveCAD.SetLayer(-1, 104)
         gActiveCAD.SetColor(-1, colUBack)
-        ' The circle is centred SewingMargin left of the origin with a radius of SewingMargin/2,
+        ' The circle is centred CircumDiameter left of the origin with a radius of CircumDiameter/2,
         ' so its right edge stays half a diameter clear of the tube at x = 0.
-        dpP0.X = -SewingMargin
+        dpP0.X = -CircumDiameter
         dpP0.Y = 0
-        dpP1.X = -SewingMargin
-        dpP1.Y = SewingMargin / 2
+        dpP1.X = -CircumDiameter
+        dpP1.Y = CircumDiameter / 2
         AddCircleBP(dpP0, dpP1)
         CircleMarking(dpP1)
 
-        dpP1.X = -SewingMargin
-        dpP1.Y = -(SewingMargin / 2)
+        dpP1.X = -CircumDiameter
+        dpP1.Y = -(CircumDiameter / 2)
         CircleMarking(dpP1)
 
         'Sewing margin
         If udtSetting.SeamAll > 0 Then
-            dpP0.X = -SewingMargin
+            dpP0.X = -CircumDiameter
             dpP0.Y = 0
-            dpP1.X = -SewingMargin
-            dpP1.Y = (SewingMargin / 2) + udtSetting.SeamAll
+            dpP1.X = -CircumDiameter
+            dpP1.Y = (CircumDiameter / 2) + udtSetting.SeamAll
             AddCircleBP(dpP0, dpP1)
         End If
 
 
         '--------------------------------------------------------------------------------------------------------
         'object details
-        dpP0.X = -(SewingMargin + 1)
+        dpP0.X = -(CircumDiameter + 1)
         dpP0.Y = 0
         gsPieceName = "Treat Bag Bottom"
         DrawText(dpP0, 104)

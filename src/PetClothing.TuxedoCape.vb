@@ -495,26 +495,26 @@ Partial Module PetClothing
         gActiveCAD.SetColor(lColor:=colUCBack)
 
         ' The cuff width matches the leg opening, and its height reuses CollarWidth.
-        Dim dF As Double = SleeveOpening
-        Dim dhc As Double = udtSetting.CollarWidth
+        Dim dCuffWidth As Double = SleeveOpening
+        Dim dCuffHeight As Double = udtSetting.CollarWidth
 
         'Edge
         dpP0.X = 0.0#
-        dpP0.Y = dhc
+        dpP0.Y = dCuffHeight
         dpP1.X = -0.25
-        dpP1.Y = dhc / 2
+        dpP1.Y = dCuffHeight / 2
         dpP2.X = -1
         dpP2.Y = 0.0#
-        ' The ends slant 1 outward, so the bottom is 2 wider than the top. Example: dF 6.3 gives a
-        ' bottom running from -1 to 7.3.
+        ' The ends slant 1 outward, so the bottom is 2 wider than the top. Example: dCuffWidth 6.3
+        ' gives a bottom running from -1 to 7.3.
         AddLineBP(dpP0, dpP2)
         bReturnVal = gActiveCAD.Last(glEHandle0)
         SetNumCopiesXData(glEHandle0, 3)
         'Top
-        dpP0.X = dF
-        dpP0.Y = dhc
+        dpP0.X = dCuffWidth
+        dpP0.Y = dCuffHeight
         dpP1.X = 0
-        dpP1.Y = dhc
+        dpP1.Y = dCuffHeight
         AddLineBP(dpP0, dpP1)
         SmallCircleMarking(dpP0)
         SmallCircleMarking(dpP1)
@@ -523,32 +523,32 @@ Partial Module PetClothing
         P3.X += 0.25
         TopNotch(P3)
         'Grain line
-        dpGrain0.X = dF / 2
-        dpGrain0.Y = dhc - 0.25
-        dpGrain1.X = dF / 2
+        dpGrain0.X = dCuffWidth / 2
+        dpGrain0.Y = dCuffHeight - 0.25
+        dpGrain1.X = dCuffWidth / 2
         dpGrain1.Y = 0.25
         DrawGrainline(dpGrain0, dpGrain1)
         'Edge
-        dpP0.X = dF
-        dpP0.Y = dhc
-        dpP1.X = (dF + 0.25)
-        dpP1.Y = dhc / 2
-        dpP2.X = (dF + 1)
+        dpP0.X = dCuffWidth
+        dpP0.Y = dCuffHeight
+        dpP1.X = (dCuffWidth + 0.25)
+        dpP1.Y = dCuffHeight / 2
+        dpP2.X = (dCuffWidth + 1)
         dpP2.Y = 0
         AddLineBP(dpP0, dpP2)
         'Bottom Left
 
         dpP0.X = -1
         dpP0.Y = 0.0#
-        dpP1.X = dF / 2
+        dpP1.X = dCuffWidth / 2
         dpP1.Y = 0.25
-        dpP2.X = dF + 1
+        dpP2.X = dCuffWidth + 1
         dpP2.Y = 0.0#
         AddLineBP(dpP0, dpP2)
 
         'Name
         dpP0.X = 0.5
-        dpP0.Y = dhc - 1
+        dpP0.Y = dCuffHeight - 1
         gsPieceName = "French Cuff"
         DrawText(dpP0, 107)
 
@@ -591,7 +591,7 @@ Partial Module PetClothing
         dpP0.Y = -udtMeas.BodyLength / 2
         SeparatePieces(143, dpP0)
 
-        dpP0.X = -dF
+        dpP0.X = -dCuffWidth
         dpP0.Y = -udtMeas.BodyLength / 2
         SeparatePieces(107, dpP0)
 

@@ -8,14 +8,14 @@ Public Class Photo
     ''' <summary>
     ''' The caller's bitmap is changed too: its resolution is set to 96 DPI.
     ''' </summary>
-    Public Function ResizePhoto(isourcePhoto As Bitmap, newSize As Size) As Bitmap
-        Dim sourcePhoto As New Bitmap(isourcePhoto, newSize.Width, newSize.Height)
-        Dim sourceGraphics As Graphics = Graphics.FromImage(sourcePhoto)
-        isourcePhoto.SetResolution(96, 96)
-        sourceGraphics.InterpolationMode = InterpolationMode.HighQualityBicubic
-        sourceGraphics.DrawImage(isourcePhoto, 0, 0, newSize.Width, newSize.Height)
-        sourceGraphics.Dispose()
-        Return sourcePhoto
+    Public Function ResizePhoto(sourcePhoto As Bitmap, newSize As Size) As Bitmap
+        Dim resizedPhoto As New Bitmap(sourcePhoto, newSize.Width, newSize.Height)
+        Dim resizedGraphics As Graphics = Graphics.FromImage(resizedPhoto)
+        sourcePhoto.SetResolution(96, 96)
+        resizedGraphics.InterpolationMode = InterpolationMode.HighQualityBicubic
+        resizedGraphics.DrawImage(sourcePhoto, 0, 0, newSize.Width, newSize.Height)
+        resizedGraphics.Dispose()
+        Return resizedPhoto
     End Function
 
     Public Function CropPhoto(inputPhoto As Bitmap, cropShape As Rectangle) As Bitmap

@@ -252,7 +252,7 @@ Public Class frmDesigner
     ' is ready.
     If bIsLoading Then Exit Sub
     Dim sCmb As String = CType(sender, ComboBoxEdit).Name
-    Dim sTexty As String = CType(sender, ComboBoxEdit).Text
+    Dim sCmbText As String = CType(sender, ComboBoxEdit).Text
     'Get value into udtSetting
     Select Case udtGlobal.iUnits
       ' Under unit setting 0 the seam text is stored as it stands.
@@ -284,7 +284,7 @@ Public Class frmDesigner
     End Select
 
     'Draw the changes
-    ComboBoxSelected(sCmb, sTexty)
+    ComboBoxSelected(sCmb, sCmbText)
   End Sub
   Private Sub chkFlap_CheckedChanged(sender As Object, e As EventArgs) Handles chkFlap.CheckedChanged
     If bIsLoading Then Exit Sub

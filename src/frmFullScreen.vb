@@ -56,8 +56,8 @@ Public Class frmFullScreen
     End Sub
     Private Sub GetSelectedLengths()
         Dim ReturnVal As Boolean = False
-        Dim lStartPoint As Long = -1
-        Dim dEntityLength, dLinearEntityLength As Double
+        Dim lCurrentEntity As Long = -1
+        Dim dLineLength, dArcLength As Double
         Dim lEntityType As Long = -1
         Dim dTotalLength As Double = Nothing
         Dim lSelectionCount As Long = Nothing
@@ -69,30 +69,30 @@ Public Class frmFullScreen
         lSelectionCount = CADAll.GetSelectionCount
 
         'get the first selected object
-        ReturnVal = CADAll.FirstSelected(lStartPoint)
+        ReturnVal = CADAll.FirstSelected(lCurrentEntity)
         'loop through selection list, to list length of all objects
 
         For lCounter = 0 To lSelectionCount - 1
-            lEntityType = CADAll.GetKind(lStartPoint)
+            lEntityType = CADAll.GetKind(lCurrentEntity)
             ' Only kinds 1 and 8 add to the total, and the other length is reset to 0 so the
             ' previous entity's value is not counted twice. Every other kind adds 0.
             If lEntityType = 1 Then
                 'get length of entity
-                ReturnVal = CADAll.EntityLength(lStartPoint, dEntityLength)
-                dLinearEntityLength = 0
+                ReturnVal = CADAll.EntityLength(lCurrentEntity, dLineLength)
+                dArcLength = 0
             ElseIf lEntityType = 8 Then
                 'get length of entity
-                ReturnVal = CADAll.EntityLength(lStartPoint, dLinearEntityLength)
-                dEntityLength = 0
+                ReturnVal = CADAll.EntityLength(lCurrentEntity, dArcLength)
+                dLineLength = 0
             Else
-                dEntityLength = 0
-                dLinearEntityLength = 0
+                dLineLength = 0
+                dArcLength = 0
             End If
             'accumulate length
-            dTotalLength = dTotalLength + dEntityLength + dLinearEntityLength
-            lEntityLayer = CADAll.GetLayerIndex(lStartPoint)
+            dTotalLength = dTotalLength + dLineLength + dArcLength
+            lEntityLayer = CADAll.GetLayerIndex(lCurrentEntity)
             'move to next selected object
-            ReturnVal = CADAll.NextSelected(lStartPoint)
+            ReturnVal = CADAll.NextSelected(lCurrentEntity)
         Next 'lCounter
 
         ' For example, a total of 12.34567 with dUnits 1 shows 12.346.

@@ -465,7 +465,7 @@ Public Class frmMeasure
 
     End Sub
 
-    Private Sub optGender0_CheckedChanged(sender As Object, e As EventArgs) Handles optGender0.Click, optGender1.Click
+    Private Sub optGender_Click(sender As Object, e As EventArgs) Handles optGender0.Click, optGender1.Click
         ' Tag "0" is Male and "1" is Female. Only Click is handled, so setting the check in code
         ' does not change udtMeas.Gender.
         udtMeas.Gender = CInt(DirectCast(sender, DevExpress.XtraEditors.CheckEdit).Tag)

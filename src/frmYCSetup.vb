@@ -48,7 +48,7 @@ Public Class frmYCSetup
         Dim dLength As Double = 0
         Dim dTop As Double = 0
         Dim dBottom As Double = 0
-        Dim dyds As String = ""
+        Dim sYards As String = ""
 
         Try
             If Not IsNumeric(txtWidth.Text) OrElse CDbl(txtWidth.Text) <= 0 Then
@@ -100,11 +100,11 @@ Public Class frmYCSetup
 
             Select Case udtGlobal.iUnits
                 Case 0
-                    dyds = CStr(Math.Round((udtLayout.FLength / 36.0), 2)) & " " & udtGlobal.sYdUnits
+                    sYards = CStr(Math.Round((udtLayout.FLength / 36.0), 2)) & " " & udtGlobal.sYdUnits
                 Case 1
-                    dyds = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2)) & " " & udtGlobal.sYdUnits
+                    sYards = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2)) & " " & udtGlobal.sYdUnits
             End Select
-            frmYardage.lblCurrLengthIns.Caption = "Current Length: " & CStr(Math.Round(dLength, 2)) & " " & udtGlobal.sUnits & " / " & dyds
+            frmYardage.lblCurrLengthIns.Caption = "Current Length: " & CStr(Math.Round(dLength, 2)) & " " & udtGlobal.sUnits & " / " & sYards
             frmYardage.lblCurrWidth.Caption = "Current Width: " & CStr(Math.Round(dWidth, 2)) & " " & udtGlobal.sUnits
             frmYardage.lblSpreadType.Caption = "Spread Type: " & udtLayout.sSpread
             frmYardage.lblCurrLengthIns.Visibility = DevExpress.XtraBars.BarItemVisibility.Always

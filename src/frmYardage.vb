@@ -158,23 +158,23 @@ Public Class frmYardage
             udtGlobal.sYdUnits = "yds"
             btnUnits.Caption = "Units: IN"
         End If
-        Dim dyds As String = ""
+        Dim sYards As String = ""
         ' FLength and FWidth are taken as inches. For example, 72 in is 72 / 36 = 2 yds, and in cm
         ' it is 72 × 2.54 = 182.88 cm, or 1.83 m. Display values round to 2 places, not to
         ' RoundUnits.
-        Dim din As String = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits), 2)) & " " & udtGlobal.sUnits
+        Dim sLength As String = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits), 2)) & " " & udtGlobal.sUnits
         Select Case udtGlobal.iUnits
             Case 0
-                dyds = CStr(Math.Round((udtLayout.FLength / 36.0), 2)) & " " & udtGlobal.sYdUnits
+                sYards = CStr(Math.Round((udtLayout.FLength / 36.0), 2)) & " " & udtGlobal.sYdUnits
             Case 1
-                dyds = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2)) & " " & udtGlobal.sYdUnits
+                sYards = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2)) & " " & udtGlobal.sYdUnits
         End Select
         Dim dWidth As Double = Math.Round((udtLayout.FWidth * udtGlobal.dUnits), 2)
         ' For spread type 1 the shown width is twice the stored width.
         If udtLayout.SpreadType = 1 Then dWidth = CDbl(dWidth * 2)
-        Dim dW As String = CStr(dWidth) & " " & udtGlobal.sUnits
-        Me.lblCurrLengthIns.Caption = "Current Length: " & din & " / " & dyds
-        Me.lblCurrWidth.Caption = "Current Width: " & dW
+        Dim sWidth As String = CStr(dWidth) & " " & udtGlobal.sUnits
+        Me.lblCurrLengthIns.Caption = "Current Length: " & sLength & " / " & sYards
+        Me.lblCurrWidth.Caption = "Current Width: " & sWidth
     End Sub
 
     Private Sub OpenMenu_Click(sender As Object, e As EventArgs) Handles btnOpen.ItemClick

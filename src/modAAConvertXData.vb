@@ -10,7 +10,7 @@ Module modAAConvertXData
         Dim bRtn As Boolean = False
         Dim bRet As Boolean = False
         Dim lEHandle As Long = -1
-        Dim lXDataLen As Long = 0
+        Dim lXDataTag As Long = 0
         Dim lNumSelected As Long = 0
 
         ' This stays False when no entity on the layer carries 202. In that case gdpP0 and gdpP1
@@ -34,10 +34,10 @@ Module modAAConvertXData
 
         bRtn = gActiveCAD.FirstSelected(lEHandle)
         Do While bRtn
-            lXDataLen = gActiveCAD.GetXData(lEHandle, 5)
+            lXDataTag = gActiveCAD.GetXData(lEHandle, 5)
             ' 202 is the value SetMirrorLineXData writes. The first match wins, and any later
             ' mirror line on the same layer is ignored.
-            If (lXDataLen = 202) Then
+            If (lXDataTag = 202) Then
                 CheckForMirrorLine = True
                 'GET THE COORDINATES OF THE LINE
                 GetPointBP(lEHandle, 0, gdpP0)
@@ -64,7 +64,7 @@ Module modAAConvertXData
         Dim bRtn As Boolean = False
         Dim bRet As Boolean = False
         Dim lEHandle As Long = -1
-        Dim lXDataLen As Long = 0
+        Dim lXDataTag As Long = 0
 
         CheckForFlipOnly = False
 
@@ -79,9 +79,9 @@ Module modAAConvertXData
         bRtn = gActiveCAD.SelectAll
         bRtn = gActiveCAD.FirstSelected(lEHandle)
         Do While bRtn
-            lXDataLen = gActiveCAD.GetXData(lEHandle, 5)
+            lXDataTag = gActiveCAD.GetXData(lEHandle, 5)
             ' 212 is the value SetFlipOnlyXData writes.
-            If (lXDataLen = 212) Then
+            If (lXDataTag = 212) Then
                 CheckForFlipOnly = True
 
                 'DON'T NEED A REGION FOR THIS OBJECT
@@ -105,7 +105,7 @@ Module modAAConvertXData
         Dim bRtn As Boolean = False
         Dim bRet As Boolean = False
         Dim lEHandle As Long = -1
-        Dim lXDataLen As Long = 0
+        Dim lXDataTag As Long = 0
         Dim lNumSelected As Long = 0
 
         CheckForBiasGrainLine = False
@@ -123,10 +123,10 @@ Module modAAConvertXData
 
         bRtn = gActiveCAD.FirstSelected(lEHandle)
         Do While bRtn
-            lXDataLen = gActiveCAD.GetXData(lEHandle, 5)
+            lXDataTag = gActiveCAD.GetXData(lEHandle, 5)
             ' 211 is the value SetBiasLineXData writes. The endpoints are stored the same way as
             ' in CheckForMirrorLine.
-            If (lXDataLen = 211) Then
+            If (lXDataTag = 211) Then
                 CheckForBiasGrainLine = True
                 'GET THE COORDINATES OF THE LINE
                 GetPointBP(lEHandle, 0, gdpP0)
@@ -151,7 +151,7 @@ Module modAAConvertXData
         Dim bRtn As Boolean = False
         Dim bRet As Boolean = False
         Dim lEHandle As Long = -1
-        Dim lXDataLen As Long = 0
+        Dim lXDataTag As Long = 0
         Dim lNumSelected As Long = 0
 
         CheckForDoNotCopy = False
@@ -169,9 +169,9 @@ Module modAAConvertXData
 
         bRtn = gActiveCAD.FirstSelected(lEHandle)
         Do While bRtn
-            lXDataLen = gActiveCAD.GetXData(lEHandle, 5)
+            lXDataTag = gActiveCAD.GetXData(lEHandle, 5)
             ' 204 is the value SetDoNotCopyXData writes.
-            If (lXDataLen = 204) Then
+            If (lXDataTag = 204) Then
                 CheckForDoNotCopy = True
                 Exit Do
             End If
@@ -193,7 +193,7 @@ Module modAAConvertXData
         Dim bRtn As Boolean = False
         Dim bRet As Boolean = False
         Dim lEHandle As Long = -1
-        Dim lXDataLen As Long = 0
+        Dim lXDataTag As Long = 0
         Dim lNumSelected As Long = 0
 
         CheckForNumCopies = False
@@ -211,11 +211,11 @@ Module modAAConvertXData
 
         bRtn = gActiveCAD.FirstSelected(lEHandle)
         Do While bRtn
-            lXDataLen = gActiveCAD.GetXData(lEHandle, 5)
+            lXDataTag = gActiveCAD.GetXData(lEHandle, 5)
 
             ' 205 is the value SetNumCopiesXData writes to slot 5. It stores the count itself in
             ' slot 4.
-            If (lXDataLen = 205) Then
+            If (lXDataTag = 205) Then
                 CheckForNumCopies = True
                 ' iNumCopies is assigned only on a match, so when False is returned it keeps the
                 ' caller's value.
@@ -240,9 +240,8 @@ Module modAAConvertXData
         Dim sPatName As String = ""
         Dim bRet As Boolean = False
         Dim lEHandle As Long = -1
-        Dim lXDataLen As Long = 0
+        Dim lXDataTag As Long = 0
         Dim lLayer As Long = -1
-        Dim lqXData As Long = 0
         Dim dpP0 As Point2d
         Dim dpP1 As Point2d
         Dim bIsGrainLine As Boolean = False
@@ -255,12 +254,11 @@ Module modAAConvertXData
         bRet = gActiveCAD.First(lEHandle)
         Do While (bRet)
             lLayer = gActiveCAD.GetLayer(lEHandle)
-            lXDataLen = gActiveCAD.GetXData(lEHandle, 5)
-            lqXData = gActiveCAD.GetXData(lEHandle, 0)
+            lXDataTag = gActiveCAD.GetXData(lEHandle, 5)
 
             ' Only the first entity with 203 in slot 5 is examined. It counts as a grainline only
             ' when both endpoints have exactly equal X.
-            If (lXDataLen = 203) Then
+            If (lXDataTag = 203) Then
                 GetPointBP(lEHandle, 0, dpP0)
                 GetPointBP(lEHandle, 1, dpP1)
 
@@ -352,7 +350,7 @@ Module modAAConvertXData
         Dim bRet As Boolean = False
         Dim bRtn As Boolean = False
         Dim lEHandle As Long = -1
-        Dim lXDataLen As Long = 0
+        Dim lXDataTag As Long = 0
         Dim lNumSelected As Long = 0
 
         IsFileWDFFile = False
@@ -365,8 +363,8 @@ Module modAAConvertXData
 
         bRtn = gCAD.FirstSelected(lEHandle)
         Do While bRtn
-            lXDataLen = gCAD.GetXData(lEHandle, 0)
-            If (lXDataLen = 201) Then
+            lXDataTag = gCAD.GetXData(lEHandle, 0)
+            If (lXDataTag = 201) Then
                 IsFileWDFFile = True
                 Exit Do
             End If

@@ -1007,8 +1007,8 @@ ErrHandler:
         Dim bReturnVal As Boolean = False
         Dim lCurrentEntity As Long = -1
         Dim dLineLength As Double = 0
+        Dim dCircleLength As Double = 0
         Dim dArcLength As Double = 0
-        Dim dPolyLineLength As Double = 0
         Dim lEntityKind As Long = -1
         Dim dTotLength As Double = 0
         Dim lCount As Long = 0
@@ -1028,22 +1028,22 @@ ErrHandler:
             ' below adds only this entity's length.
             If lEntityKind = 1 Then
                 bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dLineLength)
-                dPolyLineLength = 0
                 dArcLength = 0
+                dCircleLength = 0
             ElseIf lEntityKind = 8 Then
-                bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dPolyLineLength)
-                dLineLength = 0
-                dArcLength = 0
-            ElseIf lEntityKind = 3 Then
                 bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dArcLength)
-                dPolyLineLength = 0
+                dLineLength = 0
+                dCircleLength = 0
+            ElseIf lEntityKind = 3 Then
+                bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dCircleLength)
+                dArcLength = 0
                 dLineLength = 0
             Else
                 dLineLength = 0
-                dPolyLineLength = 0
                 dArcLength = 0
+                dCircleLength = 0
             End If
-            dTotLength = dTotLength + dLineLength + dPolyLineLength + dArcLength
+            dTotLength = dTotLength + dLineLength + dArcLength + dCircleLength
             bReturnVal = gActiveCAD.NextSelected(lCurrentEntity)
         Next lCtr
 

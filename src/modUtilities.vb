@@ -248,10 +248,10 @@ Module modUtilities
             System.Threading.Thread.CurrentThread.CurrentUICulture = uscult
         End If
     End Sub
-    Friend Function CustomBox(sInfo As String, bStyle As Integer) As Integer
+    Friend Function CustomBox(sInfo As String, iStyle As Integer) As Integer
         ' The style sets the button count: 1 shows one button, 2 shows two, 3 shows three. Other
         ' values keep the previous buttons.
-        Select Case bStyle
+        Select Case iStyle
 
             Case 1
                 frmDialog.btn0.Visible = True
