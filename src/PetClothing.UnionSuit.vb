@@ -32,8 +32,8 @@ Partial Module PetClothing
         'Body length
         '----------
 
-        gActiveCAD.SetLayer(&HFFFFFFFFFFFFFFFF, 100)
-        gActiveCAD.SetColor(&HFFFFFFFFFFFFFFFF, modLayerConstants.colUFront)
+        gActiveCAD.SetLayer(-1, 100)
+        gActiveCAD.SetColor(-1, modLayerConstants.colUFront)
         dpP0.X = 0
         ' The centre line starts half a unit up, at the point where the closing arc under "Left"
         ' begins.
@@ -220,8 +220,8 @@ Partial Module PetClothing
         'Neck Band
         '----------
 
-        gActiveCAD.SetLayer(&HFFFFFFFFFFFFFFFF, 104)
-        gActiveCAD.SetColor(&HFFFFFFFFFFFFFFFF, modLayerConstants.colUBack)
+        gActiveCAD.SetLayer(-1, 104)
+        gActiveCAD.SetColor(-1, modLayerConstants.colUBack)
         dpP0.X = 0
         dpP0.Y = 0
         dpP1.X = 0
@@ -279,8 +279,8 @@ Partial Module PetClothing
 
         'Tummy band
         '----------
-        gActiveCAD.SetLayer(&HFFFFFFFFFFFFFFFF, 101)
-        gActiveCAD.SetColor(&HFFFFFFFFFFFFFFFF, modLayerConstants.colUCFront)
+        gActiveCAD.SetLayer(-1, 101)
+        gActiveCAD.SetColor(-1, modLayerConstants.colUCFront)
         dpP0.X = 0
         dpP0.Y = 0
         dpP1.X = 0
@@ -346,8 +346,8 @@ Partial Module PetClothing
         'Union Suit
         'Back leg
         '--------
-        gActiveCAD.SetLayer(&HFFFFFFFFFFFFFFFF, 105)
-        gActiveCAD.SetColor(&HFFFFFFFFFFFFFFFF, modLayerConstants.colUSBack)
+        gActiveCAD.SetLayer(-1, 105)
+        gActiveCAD.SetColor(-1, modLayerConstants.colUSBack)
         dpP0.X = -((udtMeas.BodyCir + udtSetting.CirEase) / 4 + (udtMeas.BodyCir + udtSetting.CirEase) / 3)
         dpP0.Y = 1 + udtMeas.BLegCir / 3
 
@@ -411,8 +411,8 @@ Partial Module PetClothing
         'Front leg piece
         '---------------
 
-        gActiveCAD.SetLayer(&HFFFFFFFFFFFFFFFF, 102)
-        gActiveCAD.SetColor(&HFFFFFFFFFFFFFFFF, modLayerConstants.colUSFront)
+        gActiveCAD.SetLayer(-1, 102)
+        gActiveCAD.SetColor(-1, modLayerConstants.colUSFront)
         dpP0.X = -((udtMeas.BodyCir + udtSetting.CirEase) / 3)
         dpP0.Y = udtMeas.BodyLength - 1 / 4
         ' P0 here is the value last set for the back-leg piece.

@@ -73,9 +73,6 @@ Friend Module Settings
 
             ' Always Metropolis, whatever was stored.
             udtGlobal.SkinName = "Metropolis"
-            udtGlobal.formMainSize = New Size(udtGlobal.formMainSize.Width, udtGlobal.formMainSize.Height)
-            udtGlobal.formMainPt = New Point(udtGlobal.formMainPt.X, udtGlobal.formMainPt.Y)
-            udtGlobal.formDockerPt = New Point(udtGlobal.formDockerPt.X, udtGlobal.formDockerPt.Y)
 
             ' Any value other than 1, including 0 when nothing was loaded, means inches.
             If udtGlobal.iUnits = 1 Then

@@ -53,7 +53,6 @@ Public Class frmMeasure
                 If bListed Then
                     txtChartName.Text = udtMeas.PetName
 
-                    udtMeas.PetName = udtMeas.PetName
                     OpenMeasurementChart()
 
                     ' The chart was just read from its stored record, so it counts as saved for

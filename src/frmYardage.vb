@@ -171,7 +171,7 @@ Public Class frmYardage
         End Select
         Dim dWidth As Double = Math.Round((udtLayout.FWidth * udtGlobal.dUnits), 2)
         ' For spread type 1 the shown width is twice the stored width.
-        If udtLayout.SpreadType = 1 Then dWidth = CDbl(dWidth * 2)
+        If udtLayout.SpreadType = 1 Then dWidth = dWidth * 2
         Dim sWidth As String = CStr(dWidth) & " " & udtGlobal.sUnits
         Me.lblCurrLengthIns.Caption = "Current Length: " & sLength & " / " & sYards
         Me.lblCurrWidth.Caption = "Current Width: " & sWidth

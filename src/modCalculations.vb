@@ -38,10 +38,7 @@ Module modCalculations
     Public Function DEG2RAD(Degrees As Double) As Double
         'convert Degrees to Radians
         Try
-            Dim Radians As Double
-            ' Pi is written to 15 significant digits here and in RAD2DEG and LENGTHOFARC.
-            Radians = Degrees * (3.14159265358979 / 180)
-            DEG2RAD = Radians
+            DEG2RAD = Degrees * (modConstants.PI / 180)
         Catch ex As Exception
             modErrorCodes.GeneralError(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         End Try
@@ -113,9 +110,7 @@ Module modCalculations
     Public Function RAD2DEG(Radians As Double) As Double
         'convert Radians to degrees
         Try
-            Dim Degrees As Double
-            Degrees = Radians / (3.14159265358979 / 180)
-            RAD2DEG = Degrees
+            RAD2DEG = Radians / (modConstants.PI / 180)
         Catch ex As Exception
             modErrorCodes.GeneralError(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         End Try
@@ -130,8 +125,6 @@ Module modCalculations
             ' Unsigned angle 0..pi between vectors u and v; a zero-length vector gives a
             ' non-finite result.
             Angle = modCalculations.ARCCOS(Math.Max(-1.0, Math.Min(1.0, DOTPROD(u1, u2, v1, v2) / Length(u1, u2) / Length(v1, v2))))
-
-            Angle = Angle
         Catch ex As Exception
             modErrorCodes.GeneralError(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         End Try
@@ -303,7 +296,6 @@ Module modCalculations
 
             Dim V1x, V1y, v2x, v2y, V3x, V3y As Double
             Dim dAngle As Double
-            Dim dLength As Double
 
             V1x = dpP0.X - ArcCenter.X
             V1y = dpP0.Y - ArcCenter.Y
@@ -317,13 +309,11 @@ Module modCalculations
             dAngle = modCalculations.Angle(V1x, V1y, V3x, V3y)
             'CHECK TO SEE IF ANGLE IS = SUM OF 2 ANGLES, IF NOT ADJUST THE ANGLE VALUE
 
-            If Math.Abs(dAngle - modCalculations.Angle(V1x, V1y, v2x, v2y) - modCalculations.Angle(v2x, v2y, V3x, V3y)) > 0.005 Then
+            If Math.Abs(dAngle - modCalculations.Angle(V1x, V1y, v2x, v2y) - modCalculations.Angle(v2x, v2y, V3x, V3y)) > modConstants.Epsilon Then
                 dAngle = 6.28318530717958 - dAngle
             End If
             'FIND LENGTH OF ARC
-            dLength = dAngle * modCalculations.Length(V1x, V1y)
-
-            LENGTHOFARC = dLength
+            LENGTHOFARC = dAngle * modCalculations.Length(V1x, V1y)
         Catch ex As Exception
             modErrorCodes.GeneralError(System.Reflection.MethodBase.GetCurrentMethod.Name, ex)
         End Try
@@ -402,7 +392,7 @@ CleanUpAndExit:
                 GoTo CleanUpAndExit
             End If
             If x = -1 Then
-                ARCCOS = 3.14159265358979
+                ARCCOS = modConstants.PI
                 GoTo CleanUpAndExit
             End If
             ' Uses acos(x) = atan(-x / sqrt(1 - x²)) + pi/2. x = ±1 is handled above because 1 -

@@ -224,22 +224,22 @@ Module modComboBoxes
                     Select Case udtSetting.SeamAll
                         Case 0
                             cmbSeams.Text = (0).ToString
-                        Case CDbl(1 / 8)
+                        Case 1 / 8
                             cmbSeams.Text = (0.3).ToString
-                        Case CDbl(2 / 8)
+                        Case 2 / 8
                             cmbSeams.Text = (0.6).ToString
-                        Case CDbl(3 / 8)
+                        Case 3 / 8
                             cmbSeams.Text = (1).ToString
-                        Case CDbl(4 / 8)
+                        Case 4 / 8
                             cmbSeams.Text = (1.3).ToString
                         ' Both 0.64 and 5/8 show the same entry.
-                        Case 0.64, CDbl(5 / 8)
+                        Case 0.64, 5 / 8
                             cmbSeams.Text = (1.6).ToString
-                        Case CDbl(6 / 8)
+                        Case 6 / 8
                             cmbSeams.Text = (2).ToString
-                        Case CDbl(7 / 8)
+                        Case 7 / 8
                             cmbSeams.Text = (2.5).ToString
-                        Case CDbl(8 / 8)
+                        Case 8 / 8
                             cmbSeams.Text = (3).ToString
                     End Select
             End Select

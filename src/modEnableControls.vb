@@ -442,8 +442,8 @@ Module modEnableControls
                 udtSetting.Width = 12
                 udtSetting.Length = 15
                 'display the default in the style setting textbox converted to the selected units
-                cmbWidth.Text = CDbl(udtSetting.Width * udtGlobal.dUnits).ToString
-                cmbLength.Text = CDbl(udtSetting.Length * udtGlobal.dUnits).ToString
+                cmbWidth.Text = (udtSetting.Width * udtGlobal.dUnits).ToString
+                cmbLength.Text = (udtSetting.Length * udtGlobal.dUnits).ToString
 
         End Select
 
@@ -819,7 +819,7 @@ Module modEnableControls
             udtSetting.Height = 5
 
             'display defaults
-            cmbHeight.Text = CDbl(udtSetting.Height * udtGlobal.dUnits).ToString
+            cmbHeight.Text = (udtSetting.Height * udtGlobal.dUnits).ToString
 
             ' Height 5 is displayed through CDbl, so with dUnits 2.54 the box reads 12.7 rather
             ' than 13.

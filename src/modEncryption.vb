@@ -103,7 +103,6 @@ Module modEncryption
         Dim csDecrypt As CryptoStream
         Dim bytTmp() As Byte
         Dim rijAlg As Security.Cryptography.RijndaelManaged
-        Dim strRet As String = String.Empty
 
         ' When passed in, the string is a unicode string
         ' convert it back to a byte array.
@@ -154,8 +153,7 @@ Module modEncryption
         End Try
 
         ' Convert the byte array back into a string.
-        strRet = StripNullCharacters(System.Text.Encoding.UTF8.GetString(bytTmp))
-        Return strRet
+        Return StripNullCharacters(System.Text.Encoding.UTF8.GetString(bytTmp))
 
     End Function
 

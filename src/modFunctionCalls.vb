@@ -98,9 +98,7 @@ Module modFunctionCalls
     End Sub
 
     Public Function FindEntityBP(ByRef dpP0 As Point2d) As Long
-        Dim EH As Long
-        EH = gActiveCAD.FindEntity(dpP0.X, dpP0.Y)
-        FindEntityBP = EH
+        FindEntityBP = gActiveCAD.FindEntity(dpP0.X, dpP0.Y)
     End Function
 
     Public Sub GetArcDataBP(ByRef ArcCenterPoint As Point2d, ByRef ArcRadius As Double, ByRef ArcStartAngle As Double, ByRef ArcSpanAngle As Double)

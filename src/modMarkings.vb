@@ -1051,10 +1051,10 @@ ErrHandler:
         ' when iUnits is 1. In release mode only the converted value is shown. Example: 10 in with
         ' dUnits 2.54 reads 25.4 followed by sUnitsAbr.
         If Not gbReleaseMode Then
-            sTemp = Math.Round(CDbl(dTotLength), 3).ToString & " in"
-            If udtGlobal.iUnits = 1 Then sTemp = sTemp & " " & Math.Round(CDbl(dTotLength * udtGlobal.dUnits), 3).ToString & " " & udtGlobal.sUnitsAbr
+            sTemp = Math.Round(dTotLength, 3).ToString & " in"
+            If udtGlobal.iUnits = 1 Then sTemp = sTemp & " " & Math.Round(dTotLength * udtGlobal.dUnits, 3).ToString & " " & udtGlobal.sUnitsAbr
         Else
-            sTemp = Math.Round(CDbl(dTotLength * udtGlobal.dUnits), 3).ToString & " " & udtGlobal.sUnitsAbr
+            sTemp = Math.Round(dTotLength * udtGlobal.dUnits, 3).ToString & " " & udtGlobal.sUnitsAbr
         End If
         Exit Sub
 

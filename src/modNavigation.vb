@@ -114,7 +114,6 @@ Module modNavigation
                         iResponse = CustomBox(sMsg, 1)
                     Else
                         frmDesigner.Hide()
-                        gActiveCAD = gActiveCAD
                         frmPrint.MdiParent = frmMain
                         frmPrint.Show()
                     End If

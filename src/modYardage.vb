@@ -410,8 +410,6 @@ Module modYardage
             ' The text is placed 2 units below the bottom edge. For a full width of 60 the first
             ' line sits at y = -62 and the second at y = -63.25.
             dpP0.Y = -(HalfOrFullWidth + 2.0#)
-            TextString = TextString
-
             '--- first line of text
             AddTextBP(dpP0, TextString)
 
