@@ -87,7 +87,7 @@ Public Class frmDocker
 
         If gActiveCAD.IsAnythingSelected() = False Then
             sMsg = "Please select objects."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             bPassed1 = False
         End If
 

@@ -28,7 +28,7 @@ Public Class frmGuideSheet
         Try
             If Not File.Exists(sGuideSheetHTML) Then
                 sMsg = "The guide sheet could not be created."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
             ' Another screen may have taken the print controls since this one loaded.

@@ -243,7 +243,7 @@ Public Class frmHelp
                 End If
             Else
                 sMsg = "The selected movie could not be found."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             End If
         End If
 

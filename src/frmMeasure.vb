@@ -92,7 +92,7 @@ Public Class frmMeasure
         Try
             If Not gbRetailMode Then
                 sMsg = "This program is running in evaluation mode.  Deleting measurement charts has been disabled."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -101,7 +101,7 @@ Public Class frmMeasure
             If (InstrCount(udtMeas.PetName, "Sample") > 0) Then
 
                 sMsg = "The sample measurement chart cannot be deleted."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -109,7 +109,7 @@ Public Class frmMeasure
                 sName = lstCharts.SelectedItem.ToString
             Else
                 sMsg = "Please select a chart to delete."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -118,7 +118,7 @@ Public Class frmMeasure
             If sName = "Sample_Chart" Then
 
                 sMsg = "The sample measurement chart cannot be deleted."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -127,10 +127,10 @@ Public Class frmMeasure
                 If lstCharts.SelectedItems.Count = 1 Then
 
                     sMsg = "Delete selected chart " & sName & "?"
-                    iResponse = CustomBox(sMsg, 2)
+                    iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNo)
 
                     ' A response of 2 confirms. Any other value leaves the chart in place.
-                    If iResponse = 2 Then
+                    If iResponse = modConstants.MsgYes Then
                         udtMeas.PetName = sName
                         DeleteMeasurementRecord()
 
@@ -157,7 +157,7 @@ Public Class frmMeasure
                 udtMeas.PetName = lstCharts.SelectedItem.ToString
             Else
                 sMsg = "Please select a chart to open."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -173,7 +173,7 @@ Public Class frmMeasure
         Try
             If Not gbRetailMode Then
                 sMsg = "This program is running in evaluation mode.  Saving measurement charts has been disabled."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
 
                 ' In evaluation mode the sample is reloaded, and unsaved edits on screen are
                 ' discarded.
@@ -185,7 +185,7 @@ Public Class frmMeasure
 
             If Trim(txtPetName.Text) = "" Then
                 sMsg = "Please enter a chart name."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -195,7 +195,7 @@ Public Class frmMeasure
             ' This runs after trimming, so any typed name containing "Sample" is refused.
             If InstrCount(udtMeas.PetName, "Sample") > 0 Then
                 sMsg = "The sample measurement chart cannot be changed."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -237,8 +237,8 @@ Public Class frmMeasure
 
             If gbChartLoadedFlag And Not bChartSaved Then
                 sMsg = "The current measurement chart has not been saved.  Clear the current chart anyway?"
-                iResponse = CustomBox(sMsg, 2)
-                If iResponse = 2 Then
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNo)
+                If iResponse = modConstants.MsgYes Then
                     ClearChart()
                     webChartSummary.Navigate("about:blank")
                 End If
@@ -272,7 +272,7 @@ Public Class frmMeasure
             Else
                 If Not gbChartLoadedFlag Then
                     sMsg = "Please create a new chart or load an existing chart."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                     txtChartName.Focus()
                     Exit Sub
                 End If
@@ -288,14 +288,14 @@ Public Class frmMeasure
                             sMsg = "Measurement chart was saved in centimeters.  " &
                                "Program units are set to inches.  " &
                                "Change program units to centimeters to proceed with this chart."
-                            iResponse = CustomBox(sMsg, 1)
+                            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                             Exit Sub
 
                         Case 1
                             sMsg = "Measurement chart was saved in inches.  " &
                                "Program units are set to centimeters.  " &
                                "Change program units to inches to proceed with this chart."
-                            iResponse = CustomBox(sMsg, 1)
+                            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                             Exit Sub
                     End Select
                 End If
@@ -336,7 +336,7 @@ Public Class frmMeasure
         Try
             If Not gbRetailMode Then
                 sMsg = "This program is running in evaluation mode.  Printing has been disabled."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -439,8 +439,8 @@ Public Class frmMeasure
         Try
             sMsg = "This command cannot be undone. Clear photo?"
 
-            iResponse = CustomBox(sMsg, 2)
-            If iResponse = 2 Then
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNo)
+            If iResponse = modConstants.MsgYes Then
 
                 iIndex = CInt(DirectCast(sender, DevExpress.XtraEditors.SimpleButton).Tag)
 

@@ -34,7 +34,7 @@ Public Class frmOpen
 
             If Not IsFileExtensionValid(dlgOpen.FileName) Then
                 sMsg = "Supported image formats are .png, .bmp, and .jpg."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
             txtFileName.Text = dlgOpen.FileName
@@ -58,7 +58,7 @@ Public Class frmOpen
         Try
             If Not File.Exists(txtFileName.Text) Or Not IsFileExtensionValid(txtFileName.Text) Then
                 sMsg = "Please select an image to open."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -73,7 +73,7 @@ Public Class frmOpen
             bReturnVal = gActiveCAD.AddImage(txtFileName.Text, (dpMin.X + dpMax.X - dWidth) / 2.0#, (dpMin.Y + dpMax.Y - dHeight) / 2.0#, dWidth, dHeight)
             If Not bReturnVal Then
                 sMsg = "The image could not be opened."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
             gActiveCAD.RedrawTool()

@@ -204,7 +204,7 @@ Public Class frmPrint
         ' Any pet name containing "Sample" blocks printing. Saving uses the same test.
         If InstrCount(udtMeas.PetName, "Sample") > 0 Then
             sMsg = "A sample measurement chart is currently loaded.  Patterns drafted from sample measurement charts cannot be printed.  Please load another measurement chart."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         Else
             Try
                 ' Summary.htm is checked only after HTMLDesignSettings runs. If the file is still
@@ -236,7 +236,7 @@ Public Class frmPrint
 
         If InstrCount(udtMeas.PetName, "Sample") > 0 Then
             sMsg = "A sample measurement chart is currently loaded.  Patterns drafted from sample measurement charts cannot be saved.  Please load another measurement chart."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         Else
             Try
                 ' Only clothing adds the pet name to the file name; for example, style Coat for
@@ -274,7 +274,7 @@ Public Class frmPrint
                 Else
                     sMsg = "Patterns and summary have been saved."
                 End If
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
 
             Catch ex As Exception
                 Dim sMethodName As String = System.Reflection.MethodInfo.GetCurrentMethod.Name
@@ -379,7 +379,7 @@ Public Class frmPrint
             CreateLayoutBlocks()
         Else
             sMsg = "Please select the objects to group."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End If
     End Sub
 
@@ -391,7 +391,7 @@ Public Class frmPrint
             Dim bSelected As Boolean = CADAll.DeSelectAll
         Else
             sMsg = "Please select the objects to ungroup."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End If
     End Sub
 

@@ -48,7 +48,7 @@ Public Class frmReprint
             If lstReprintFiles.SelectedIndex < 0 Then Exit Sub
             If Not gbRetailMode Then
                 sMsg = "This program is running in evaluation mode.  Printing patterns has been disabled."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
             RePrintStyle(sReprintPath & lstReprintFiles.SelectedItem.ToString())

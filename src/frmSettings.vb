@@ -228,7 +228,7 @@ Public Class frmSettings
             sMsg = "This program uses inches to calculate and draft patterns.  " & vbCrLf & vbCrLf
             sMsg = sMsg & "Use of centimeters is for display purposes only." & vbCrLf & vbCrLf
             sMsg = sMsg & "There will be some rounding  and measuring differences when using centimeters."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             udtGlobal.RoundUnits = 1
             optUnits1.Checked = True
         End If
@@ -502,7 +502,7 @@ Public Class frmSettings
                 sMsg = "An internet connection was not found. If this computer can be connected to " & _
                        "the internet, we recommend you do so before deactivating your program.  " & _
                        "If not, you will need to telephone or fax your deactivation information Contoso Pattern Works."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             End If
 
             btnSave.Enabled = False
@@ -557,7 +557,7 @@ Public Class frmSettings
             End If
 
             sMsg = "Files and folders have been successfully backed up."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
 
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
@@ -574,7 +574,7 @@ Public Class frmSettings
         udtGlobal.LaunchInstance = True
         UpdateSettings()
         sMsg = "Settings have been saved."
-        iResponse = CustomBox(sMsg, 1)
+        iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
 
     End Sub
 
@@ -623,7 +623,7 @@ Public Class frmSettings
             Process.Start(sLink)
         Else
             sMsg = "An internet connection is required to access release notes.  Please connect to the internet and try again."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End If
     End Sub
 
@@ -645,10 +645,10 @@ Public Class frmSettings
 
         sMsg = "This command will deactivate your program so that it can be moved to a new computer and CANNOT be undone. " & _
                                 "Do you wish to continue?"
-        iResult = CustomBox(sMsg, 2)
+        iResult = CustomBox(sMsg, modConstants.MsgBoxYesNo)
 
         ' A CustomBox of type 2 returns 2 for Yes; any other answer leaves everything untouched.
-        If iResult = 2 Then  'Yes' 
+        If iResult = modConstants.MsgYes Then
 
             ' The INI file is deleted before the text file is written, so a failure writing
             ' Deactivation.txt still leaves the INI file gone. Exceptions here are not caught in
@@ -700,7 +700,7 @@ Public Class frmSettings
                     "support@contoso.example." & vbCrLf & vbCrLf
             sMsg = sMsg & "Once we receive your de-activation code, we will reset your license record." & vbCrLf & vbCrLf
             sMsg = sMsg & "Please note your Product Key.  You will need it for activation on the new computer." & vbCrLf & vbCrLf
-            iResult = CustomBox(sMsg, 1)
+            iResult = CustomBox(sMsg, modConstants.MsgBoxOk)
 
             If File.Exists(sFile) Then
                 ' Opens the text file with its associated program before the process ends.

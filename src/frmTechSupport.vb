@@ -30,11 +30,11 @@ Public Class frmTechSupport
         Try
             If txtName.Text.Trim = "" Or Not IsValidEmailFormat(txtEmail.Text.Trim) Then
                 sMsg = "Please enter your name and a valid email address."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             ElseIf txtSubject.Text.Trim = "" Or txtProblem.Text.Trim = "" Then
                 sMsg = "Please enter a subject and describe the problem."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 
@@ -57,7 +57,7 @@ Public Class frmTechSupport
 
             sMsg = "Your support ticket has been saved to the file - SUPPORTTICKET.TXT - in the program folder." & vbCrLf & vbCrLf
             sMsg = sMsg & "Attach this file or copy and paste the text in an email and send to support@contoso.example."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             Me.Dispose()
         Catch ex As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)

@@ -38,7 +38,7 @@ Public Class frmTextEditor
         Try
             If txtText.Text.Trim = "" Then
                 sMsg = "Please enter the text."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 

@@ -73,10 +73,10 @@ Public Class frmYCOpen
                     gbLayoutSet = True
 
                     sMsg = "You have a selected a saved layout. To edit a saved layout, the fabric rectangle and layout text will be deleted.  Do you wish to edit the saved layout?"
-                    iResponse = CustomBox(sMsg, 2)
+                    iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNo)
                     ' Only a response of 2 erases the walls and text and marks the layout as not
                     ' an existing one.
-                    If iResponse = 2 Then
+                    If iResponse = modConstants.MsgYes Then
                         udtLayout.OpenedExisting = False
                         Call modYardage.EraseWalls()
                         Call modYardage.EraseText()
@@ -106,7 +106,7 @@ Public Class frmYCOpen
             frmYardage.sbDrawingName.Caption = "Drawing Name: " & udtGlobal.LayoutName
         Else
             sMsg = "This program is running in evaluation mode.  Opening layouts has been disabled."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End If
     End Sub
 
@@ -148,9 +148,9 @@ Public Class frmYCOpen
         If sDeleteFileName = "" Then Exit Sub
 
         sMsg = "This command cannot be undone.  Delete layout " & sDeleteFileName & " ?"
-        iResponse = CustomBox(sMsg, 2)
+        iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNo)
 
-        If (iResponse <> 2) Then Exit Sub
+        If (iResponse <> modConstants.MsgYes) Then Exit Sub
 
         File = gsSystemPath & "\Layouts\" & sLayoutName
 

@@ -43,7 +43,7 @@ Public Class frmYCReprint
             If lstReprintFiles.SelectedIndex < 0 Then Exit Sub
             If Not gbRetailMode Then
                 sMsg = "This program is running in evaluation mode.  Printing files has been disabled."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
             RePrintYCStyle(sReprintPath & lstReprintFiles.SelectedItem.ToString())

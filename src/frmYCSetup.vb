@@ -64,7 +64,7 @@ Public Class frmYCSetup
                 sMsg = ""
             End If
             If sMsg <> "" Then
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
 

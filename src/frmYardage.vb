@@ -185,7 +185,7 @@ Public Class frmYardage
                 Call TrackUndo()
             Case False
                 sMsg = "This program is running in evaluation mode.  A sample file has been provided."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End Select
     End Sub
 
@@ -196,7 +196,7 @@ Public Class frmYardage
                 Call TrackUndo()
             Case False
                 sMsg = "This program is running in evaluation mode.  Saving files has been disabled."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End Select
     End Sub
 
@@ -207,7 +207,7 @@ Public Class frmYardage
                 Call TrackUndo()
             Case False
                 sMsg = "This program is running in evaluation mode.  Printing files has been disabled."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End Select
     End Sub
 
@@ -360,14 +360,14 @@ Public Class frmYardage
     Private Sub btnSetup_ItemClick(sender As Object, e As EventArgs) Handles btnSetup.ItemClick
         If Me.CAD1.IsDrawingEmpty Then
             sMsg = "Please open a file before proceeding to layout setup"
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         ElseIf gbLayoutSet And Not gbStyleSaved Then
             sMsg = "Current layout has not been saved.  Save layout?"
-            iResponse = CustomBox(sMsg, 3)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNoCancel)
             Select Case iResponse
-                Case 2
+                Case modConstants.MsgYes
                     Call SaveMenu_Click(sender, e)
-                Case 1
+                Case modConstants.MsgNo
                 Case Else
                     Exit Sub
             End Select
@@ -376,7 +376,7 @@ Public Class frmYardage
                 frmYCSetup.ShowDialog()
             Else
                 sMsg = "This file contains patterns that have not been grouped. Please group pattern pieces before proceeding.  See Group Patterns in the help file."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                 Exit Sub
             End If
             ' This is reached only after the setup dialog was shown.
@@ -384,7 +384,7 @@ Public Class frmYardage
         Else
             If CheckForAllBlocksYC() Then
                 sMsg = "This file contains patterns that have not been grouped. Please group pattern pieces before proceeding.  See Group Patterns in the help file."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             Else
                 frmYCSetup.ShowDialog()
             End If
@@ -407,7 +407,7 @@ Public Class frmYardage
             Call TrackUndo()
         Else
             sMsg = "Fabric layout must be created first."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
         End If
     End Sub
 
@@ -417,14 +417,14 @@ Public Class frmYardage
 
     Private Sub btnShowWelcome_ItemClick(sender As Object, e As EventArgs) Handles btnHome.ItemClick
         udtLayout.OpenedExisting = False
-        ' CustomBox response 2 saves and then closes, 1 closes without saving, and anything else
-        ' keeps the form open.
+        ' Yes saves and then closes, No closes without saving, and anything else keeps the form
+        ' open.
         If Not gActiveCAD.IsDrawingEmpty Then
             If gbDrawingHasChanged Then
                 sMsg = "Save layout before closing?"
-                iResponse = CustomBox(sMsg, 3)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxYesNoCancel)
                 Select Case iResponse
-                    Case 2
+                    Case modConstants.MsgYes
                         gActiveCAD.PurgeErased()
                         gActiveCAD.UnloadUnusedSymbolDefinitions()
                         Call SaveYCFile()
@@ -432,7 +432,7 @@ Public Class frmYardage
                         'Added mdi parent
                         frmWelcome.MdiParent = frmMain
                         frmWelcome.Show()
-                    Case 1
+                    Case modConstants.MsgNo
                         Me.Dispose()
                         'Added mdi parent
                         frmWelcome.MdiParent = frmMain

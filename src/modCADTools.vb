@@ -101,7 +101,7 @@ Module modCADTools
         Dim bHaveSelected As Boolean = True
         If Not gActiveCAD.IsAnythingSelected() Then
             sMsg = "Please select a pattern."
-            iResponse = CustomBox(sMsg, 1)
+            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             bHaveSelected = False
         End If
         Return bHaveSelected
@@ -142,12 +142,12 @@ Module modCADTools
 
             If EmbCheckForSelected = False Then
                 sMsg = "Pattern pieces cannot be edited scaled, copied, or rotated.  Please select an image."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
             End If
 
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            iResponse = CustomBox(sProcName & " " & ex.Message, 1)
+            iResponse = CustomBox(sProcName & " " & ex.Message, modConstants.MsgBoxOk)
         End Try
     End Function
 
@@ -186,7 +186,7 @@ Module modCADTools
                 bRet = gActiveCAD.SymbolCreateAutoRefPoint(sNewSymName)
                 If Not bRet Then
                     sMsg = "Pattern piece was not grouped.  Please try again."
-                    iResponse = CustomBox(sMsg, 1)
+                    iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                     glCurrUserTool = 0
                 Else
                     gActiveCAD.RedrawTool()
@@ -200,7 +200,7 @@ Module modCADTools
 
         Catch ex As Exception
             Dim sProcName As String = System.Reflection.MethodBase.GetCurrentMethod().Name
-            iResponse = CustomBox(sProcName & " " & ex.Message, 1)
+            iResponse = CustomBox(sProcName & " " & ex.Message, modConstants.MsgBoxOk)
         End Try
     End Sub
 

@@ -37,7 +37,7 @@ Module modErrorCodes
               "choose Create Support Ticket from the Help menu and follow the instructions." &
               "  Please DO NOT uninstall your program unless instructed by our support staff."
 
-        iRet = CustomBox(errorMessage & msg, 1)
+        iRet = CustomBox(errorMessage & msg, modConstants.MsgBoxOk)
 
         errorMessage += vbNewLine & "*****************************************"
 

@@ -23,7 +23,7 @@ Module modMeasuresPrint
                 Dim sMsg2 As String = "A sample measurement chart is currently loaded.  " & _
                         "Patterns drafted from sample measurement charts cannot be printed.  " & _
                         "Please load another measurement chart."
-                Dim iResponse2 As Integer = CustomBox(sMsg2, 1)
+                Dim iResponse2 As Integer = CustomBox(sMsg2, modConstants.MsgBoxOk)
                 Exit Sub
             End If
             ' All print settings have to be applied to the CAD control before PrintFile, which

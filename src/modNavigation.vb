@@ -111,7 +111,7 @@ Module modNavigation
                     ' designer stays open.
                     If Not gbPatternsExistFlag And Not gbPocketExistsFlag Then
                         sMsg = "Please select an item."
-                        iResponse = CustomBox(sMsg, 1)
+                        iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                     Else
                         frmDesigner.Hide()
                         frmPrint.MdiParent = frmMain

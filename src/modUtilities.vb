@@ -205,7 +205,7 @@ Module modUtilities
                 If gbPatternsExistFlag = False And gbPocketExistsFlag = False Then
                     'No item exists, display an error message.
                     sInfo = "Please select an item."
-                    iResponse = CustomBox(sInfo, 1)
+                    iResponse = CustomBox(sInfo, modConstants.MsgBoxOk)
                 Else
                     frmDesigner.Hide()
                     frmPrint.MdiParent = frmMain

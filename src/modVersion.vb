@@ -54,7 +54,7 @@ Module modVersion
             sMsg = "The remote name could not be resolved"
             If InstrCount(ex.ToString, sMsg) > 0 Then
                 sMsg = "This program requires an active internet connection. An active internet connection could not be found."
-                iResponse = CustomBox(sMsg, 1)
+                iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
 
             Else
                 Call GeneralErrorNoDialog(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
