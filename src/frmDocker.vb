@@ -206,7 +206,7 @@ Public Class frmDocker
                 ' kinds are left as they are but still redrawn.
                 Select Case lKindOf
 
-                    Case 125
+                    Case modConstants.objJPEG
 
                         ' The centre of the selected item is the pivot, so the shape keeps its
                         ' place while it resizes.

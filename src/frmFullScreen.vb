@@ -76,11 +76,11 @@ Public Class frmFullScreen
             lEntityType = CADAll.GetKind(lCurrentEntity)
             ' Only kinds 1 and 8 add to the total, and the other length is reset to 0 so the
             ' previous entity's value is not counted twice. Every other kind adds 0.
-            If lEntityType = 1 Then
+            If lEntityType = modConstants.objLines Then
                 'get length of entity
                 ReturnVal = CADAll.EntityLength(lCurrentEntity, dLineLength)
                 dArcLength = 0
-            ElseIf lEntityType = 8 Then
+            ElseIf lEntityType = modConstants.objArcs Then
                 'get length of entity
                 ReturnVal = CADAll.EntityLength(lCurrentEntity, dArcLength)
                 dLineLength = 0

@@ -67,7 +67,7 @@ Module modCADTools
                 If gActiveCAD.IsAnythingSelected Then
                     lKind = gActiveCAD.GetKind(lEHandle)
                     ' Only kind 125 entities are rotated, each about its own computed center.
-                    If lKind = 125 Then
+                    If lKind = modConstants.objJPEG Then
                         bRet = gActiveCAD.ComputeCenter(lEHandle, gdpP0.X, gdpP0.Y)
                         RotateSelectedBP(gdpP0, dRotAngle)
                         ' The whole selection has turned once, so the walk ends here.
@@ -126,7 +126,7 @@ Module modCADTools
                 bRet = gActiveCAD.FirstSelected(lEHandle)
                 For lCtr = 0 To lCount - 1
                     lKind = gActiveCAD.GetKind(lEHandle)
-                    If lKind <> 125 Then
+                    If lKind <> modConstants.objJPEG Then
                         gActiveCAD.SetSelected(lEHandle, False)
                     Else
                         EmbCheckForSelected = True

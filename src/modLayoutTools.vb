@@ -57,7 +57,7 @@ Module modLayoutTools
             Do While MyStatus = True
                 lKind = gActiveCAD.GetKind(lEnt)
 
-                If lKind = 14 Then
+                If lKind = modConstants.objSymbols Then
                     MyStatus = gActiveCAD.GetSymScale(lEnt, ptTemp.X, ptTemp.Y)
                     If ptTemp.Y = -1 Then ptTemp.Y = 1 Else ptTemp.Y = -1 'Flip the Y
                     ptTemp.X = 1
@@ -89,7 +89,7 @@ Module modLayoutTools
             Do While MyStatus = True
                 lKind = gActiveCAD.GetKind(lEnt)
 
-                If lKind = 14 Then
+                If lKind = modConstants.objSymbols Then
                     MyStatus = gActiveCAD.GetSymScale(lEnt, ptTemp.X, ptTemp.Y)
                     If ptTemp.X = -1 Then ptTemp.X = 1 Else ptTemp.X = -1 'Flip the X
                     ptTemp.Y = 1
@@ -121,7 +121,7 @@ Module modLayoutTools
                 MovePt.X = CenterPt.X + 5
                 MovePt.Y = CenterPt.Y
 
-                If lKind = 14 Then CopySelectedBP(CenterPt, MovePt, 1)
+                If lKind = modConstants.objSymbols Then CopySelectedBP(CenterPt, MovePt, 1)
 
                 MyStatus = gActiveCAD.NextSelected(lEnt)
             Loop
@@ -150,7 +150,7 @@ Module modLayoutTools
             Do While MyStatus = True
                 lKind = gActiveCAD.GetKind(lSymbol)
 
-                If lKind = 14 Then
+                If lKind = modConstants.objSymbols Then
                     dSymangle = gActiveCAD.GetSymAngle(lSymbol)
                     dSymangle = dSymangle + DEG2RAD(dAngle)
                     MyStatus = gActiveCAD.SetSymAngle(lSymbol, dSymangle)
@@ -182,7 +182,7 @@ Module modLayoutTools
             Do While MyStatus = True
                 lKind = gActiveCAD.GetKind(lEnt)
 
-                If lKind = 14 Then
+                If lKind = modConstants.objSymbols Then
                     ptTemp.X = nScaleX
                     ptTemp.Y = nScaleY
                     SetSymbolScaleBP(lEnt, ptTemp)

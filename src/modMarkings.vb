@@ -1026,15 +1026,15 @@ ErrHandler:
             lLayerNum = gActiveCAD.GetLayer(lCurrentEntity)
             ' The two variables not filled for the current kind are zeroed, so the single sum
             ' below adds only this entity's length.
-            If lEntityKind = 1 Then
+            If lEntityKind = modConstants.objLines Then
                 bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dLineLength)
                 dArcLength = 0
                 dCircleLength = 0
-            ElseIf lEntityKind = 8 Then
+            ElseIf lEntityKind = modConstants.objArcs Then
                 bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dArcLength)
                 dLineLength = 0
                 dCircleLength = 0
-            ElseIf lEntityKind = 3 Then
+            ElseIf lEntityKind = modConstants.objCircles Then
                 bReturnVal = gActiveCAD.EntityLength(lCurrentEntity, dCircleLength)
                 dArcLength = 0
                 dLineLength = 0

@@ -26,7 +26,7 @@ Module modYardage
 
             If cw.IsValid(lSymbol) Then
                 Dim lKind = cw.GetKind(lSymbol)
-                If lKind <> 14 Then
+                If lKind <> modConstants.objSymbols Then
                     lLayer = cw.GetLayer(lSymbol)
                     CheckForAllBlocksYC = True
                     Exit Do
@@ -52,7 +52,7 @@ Module modYardage
         Do While lCnt = True
             Dim lKind = cw.GetKind(lSymbol)
             If cw.IsValid(lSymbol) Then
-                If lKind <> 14 Then
+                If lKind <> modConstants.objSymbols Then
                     CheckForGrouping = False
                     Exit Do
                 Else
@@ -119,7 +119,7 @@ Module modYardage
                 lKind = cw.GetKind(lEnt)
 
                 If cw.IsValid(lEnt) Then
-                    If lKind = 14 Then
+                    If lKind = modConstants.objSymbols Then
                         GetEntityExtentsBP(lEnt, ptMin, ptMax)
                         ' Pieces lying wholly above y = 0 are off the fabric and do not add to the
                         ' length.
@@ -197,7 +197,7 @@ Module modYardage
                         P1.X = udtLayout.FLength
                         P1.Y = -udtLayout.TopSelvage
                         .SetLineWidth(-1, 2)
-                        .SetLineType(-1, 18)
+                        .SetLineType(-1, modConstants.LineDashed)
                         .SetColor(-1, Color.Blue)
                         AddLineBP(P0, P1)
                     End If
@@ -210,7 +210,7 @@ Module modYardage
                         P3.X = udtLayout.FLength
                         P3.Y = -(HalfOrFullWidth - udtLayout.BottomSelvage)
                         .SetLineWidth(-1, 2)
-                        .SetLineType(-1, 18)
+                        .SetLineType(-1, modConstants.LineDashed)
                         .SetColor(-1, Color.Blue)
                         AddLineBP(P2, P3)
                     End If
@@ -224,7 +224,7 @@ Module modYardage
                         P1.X = udtLayout.FLength
                         P1.Y = -udtLayout.TopSelvage
                         .SetLineWidth(-1, 2)
-                        .SetLineType(-1, 18)
+                        .SetLineType(-1, modConstants.LineDashed)
                         .SetColor(-1, Color.Blue)
                         AddLineBP(P0, P1)
                     End If
@@ -235,7 +235,7 @@ Module modYardage
                         P1.X = udtLayout.FLength
                         P1.Y = -udtLayout.BottomSelvage
                         .SetLineWidth(-1, 2)
-                        .SetLineType(-1, 18)
+                        .SetLineType(-1, modConstants.LineDashed)
                         .SetColor(-1, Color.Blue)
                         AddLineBP(P0, P1)
                     End If
