@@ -36,7 +36,7 @@ Public Class frmYCSetup
             txtTopSelvage.Text = CStr(Math.Round(udtLayout.TopSelvage * udtGlobal.dUnits, udtGlobal.RoundUnits))
             txtBottomSelvage.Text = CStr(Math.Round(udtLayout.BottomSelvage * udtGlobal.dUnits, udtGlobal.RoundUnits))
 
-            optFolded.Checked = (udtLayout.SpreadType = 1)
+            optFolded.Checked = (udtLayout.SpreadType = modConstants.spreadFolded)
             optFlat.Checked = Not optFolded.Checked
         Catch ex As Exception
             GeneralError(System.Reflection.MethodBase.GetCurrentMethod().Name, ex)
@@ -82,10 +82,10 @@ Public Class frmYCSetup
             udtLayout.TopSelvage = dTop / udtGlobal.dUnits
             udtLayout.BottomSelvage = dBottom / udtGlobal.dUnits
             If optFolded.Checked Then
-                udtLayout.SpreadType = 1
+                udtLayout.SpreadType = modConstants.spreadFolded
                 udtLayout.sSpread = "Folded"
             Else
-                udtLayout.SpreadType = 0
+                udtLayout.SpreadType = modConstants.spreadFlat
                 udtLayout.sSpread = "Flat"
             End If
 

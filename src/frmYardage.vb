@@ -170,8 +170,8 @@ Public Class frmYardage
                 sYards = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2)) & " " & udtGlobal.sYdUnits
         End Select
         Dim dWidth As Double = Math.Round((udtLayout.FWidth * udtGlobal.dUnits), 2)
-        ' For spread type 1 the shown width is twice the stored width.
-        If udtLayout.SpreadType = 1 Then dWidth = dWidth * 2
+        ' For a folded spread the shown width is twice the stored width.
+        If udtLayout.SpreadType = modConstants.spreadFolded Then dWidth = dWidth * 2
         Dim sWidth As String = CStr(dWidth) & " " & udtGlobal.sUnits
         Me.lblCurrLengthIns.Caption = "Current Length: " & sLength & " / " & sYards
         Me.lblCurrWidth.Caption = "Current Width: " & sWidth

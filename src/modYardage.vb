@@ -158,7 +158,7 @@ Module modYardage
 
         Dim HalfOrFullWidth As Double = 0.0#
 
-        If udtLayout.SpreadType = 1 Then
+        If udtLayout.SpreadType = modConstants.spreadFolded Then
             HalfOrFullWidth = udtLayout.FWidth / 2.0#
         Else
             HalfOrFullWidth = udtLayout.FWidth
@@ -187,7 +187,7 @@ Module modYardage
                 .SetColor(-1, Color.Red)
                 AddLineBP(dpP1, dpP2)
 
-                If udtLayout.SpreadType = 0 Then
+                If udtLayout.SpreadType = modConstants.spreadFlat Then
 
                     ' In this branch the top selvage line is drawn whenever it is above 0. The
                     ' bottom line is drawn whenever it is above 0.
@@ -216,7 +216,7 @@ Module modYardage
                     End If
 
                 Else
-                    ' For SpreadType 1 both selvages are measured down from y = 0, and only the
+                    ' For a folded spread both selvages are measured down from y = 0, and only the
                     ' larger one is drawn. If they are equal, neither line is drawn.
                     If udtLayout.TopSelvage > 0.0# And udtLayout.TopSelvage > udtLayout.BottomSelvage Then
                         P0.X = 0.0#
@@ -240,7 +240,7 @@ Module modYardage
                         AddLineBP(P0, P1)
                     End If
 
-                End If    ' SpreadType = 0
+                End If    ' spreadFlat
 
                 ' Restores solid, default-width blue so later drawing does not inherit the dashed
                 ' selvage style.
@@ -370,7 +370,7 @@ Module modYardage
 
         Dim HalfOrFullWidth As Double = 0.0#
 
-        If udtLayout.SpreadType = 1 Then
+        If udtLayout.SpreadType = modConstants.spreadFolded Then
             HalfOrFullWidth = udtLayout.FWidth / 2.0#
         Else
             HalfOrFullWidth = udtLayout.FWidth
@@ -438,7 +438,7 @@ Module modYardage
     ''' </summary>
     Friend Sub AddSpreadText()
 
-        If udtLayout.SpreadType = 1 Then
+        If udtLayout.SpreadType = modConstants.spreadFolded Then
             Dim dpP0 As Point2d
             dpP0.X = 1.0#
             dpP0.Y = 1.0#
