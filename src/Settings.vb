@@ -75,7 +75,7 @@ Friend Module Settings
             udtGlobal.SkinName = "Metropolis"
 
             ' Any value other than 1, including 0 when nothing was loaded, means inches.
-            If udtGlobal.iUnits = 1 Then
+            If udtGlobal.iUnits = modConstants.unCM Then
                 udtGlobal.dUnits = 2.54
                 udtGlobal.RoundUnits = 1
                 udtGlobal.sUnits = "Centimeters"

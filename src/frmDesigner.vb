@@ -256,9 +256,9 @@ Public Class frmDesigner
     'Get value into udtSetting
     Select Case udtGlobal.iUnits
       ' Under unit setting 0 the seam text is stored as it stands.
-      Case 0
+      Case modConstants.unInch
         udtSetting.SeamAll = CDbl(cmbSeams.Text)
-      Case 1
+      Case modConstants.unCM
         ' Under unit setting 1 the listed seam values map onto eighth-inch steps, so 1.3 gives 0.5
         ' and 3.0 gives 1.0; a value not in this list leaves SeamAll unchanged.
         Select Case CDbl(cmbSeams.Text)

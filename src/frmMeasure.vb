@@ -284,14 +284,14 @@ Public Class frmMeasure
                     ' Program units other than 0 or 1 match no case, and the save continues.
                     Select Case udtGlobal.iUnits
 
-                        Case 0
+                        Case modConstants.unInch
                             sMsg = "Measurement chart was saved in centimeters.  " &
                                "Program units are set to inches.  " &
                                "Change program units to centimeters to proceed with this chart."
                             iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
                             Exit Sub
 
-                        Case 1
+                        Case modConstants.unCM
                             sMsg = "Measurement chart was saved in inches.  " &
                                "Program units are set to centimeters.  " &
                                "Change program units to inches to proceed with this chart."

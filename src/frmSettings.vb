@@ -31,7 +31,7 @@ Public Class frmSettings
             FillHeightCombo()
 
             ' Any nonzero unit code selects centimeters.
-            If udtGlobal.iUnits = 0 Then
+            If udtGlobal.iUnits = modConstants.unInch Then
                 optUnits0.Checked = True
             Else
                 optUnits1.Checked = True
@@ -51,9 +51,9 @@ Public Class frmSettings
                 ' Zero height means unset: the box shows .2 for inches or .5 for centimeters, and
                 ' .2 is stored in either case.
                 Select Case udtGlobal.iUnits
-                    Case 0
+                    Case modConstants.unInch
                         cboHeight.Text = ".2"
-                    Case 1
+                    Case modConstants.unCM
                         cboHeight.Text = ".5"
                 End Select
                 udtText.TextHeight = .2
@@ -96,9 +96,9 @@ Public Class frmSettings
                 cboHeight.Text = CDbl(udtText.TextHeight * udtGlobal.dUnits).ToString
             Else
                 Select Case udtGlobal.iUnits
-                    Case 0
+                    Case modConstants.unInch
                         cboHeight.Text = ".2"
-                    Case 1
+                    Case modConstants.unCM
                         cboHeight.Text = ".5"
                 End Select
                 udtText.TextHeight = .2
@@ -158,13 +158,13 @@ Public Class frmSettings
         cboHeight.Properties.Items.Clear()
 
         Select Case udtGlobal.iUnits
-            Case 0
+            Case modConstants.unInch
                 dH = .1
                 Do Until dH > 1
                     cboHeight.Properties.Items.Add(dH)
                     dH += .05
                 Loop
-            Case 1
+            Case modConstants.unCM
                 dH = .5
                 Do Until dH > 2.5
                     cboHeight.Properties.Items.Add(dH)
@@ -222,9 +222,9 @@ Public Class frmSettings
     Private Sub optUnits_Click(sender As Object, e As System.EventArgs) Handles optUnits0.Click, optUnits1.Click
         If bIsLoading Then Exit Sub
         udtGlobal.iUnits = CInt(CType(sender, DevExpress.XtraEditors.CheckEdit).Tag)
-        If udtGlobal.iUnits = 0 Then
+        If udtGlobal.iUnits = modConstants.unInch Then
             udtGlobal.RoundUnits = 3
-        ElseIf udtGlobal.iUnits = 1 Then
+        ElseIf udtGlobal.iUnits = modConstants.unCM Then
             sMsg = "This program uses inches to calculate and draft patterns.  " & vbCrLf & vbCrLf
             sMsg = sMsg & "Use of centimeters is for display purposes only." & vbCrLf & vbCrLf
             sMsg = sMsg & "There will be some rounding  and measuring differences when using centimeters."
@@ -570,7 +570,7 @@ Public Class frmSettings
 
         ' 2.54 centimeters per inch converts the inch-based drafting values for display; inches
         ' use a factor of 1.
-        If udtGlobal.iUnits = 1 Then udtGlobal.dUnits = 2.54 Else udtGlobal.dUnits = 1
+        If udtGlobal.iUnits = modConstants.unCM Then udtGlobal.dUnits = 2.54 Else udtGlobal.dUnits = 1
         udtGlobal.LaunchInstance = True
         UpdateSettings()
         sMsg = "Settings have been saved."

@@ -99,9 +99,9 @@ Public Class frmYCSetup
             frmYardage.btnCalculate.Enabled = gbLayoutSet
 
             Select Case udtGlobal.iUnits
-                Case 0
+                Case modConstants.unInch
                     sYards = CStr(Math.Round((udtLayout.FLength / 36.0), 2)) & " " & udtGlobal.sYdUnits
-                Case 1
+                Case modConstants.unCM
                     sYards = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2)) & " " & udtGlobal.sYdUnits
             End Select
             frmYardage.lblCurrLengthIns.Caption = "Current Length: " & CStr(Math.Round(dLength, 2)) & " " & udtGlobal.sUnits & " / " & sYards

@@ -50,15 +50,15 @@ Public Class frmYardage
             ' leaves them as they are. dUnits converts inches to the display unit, so 10 in shows
             ' as 25.4 cm.
             Select Case udtGlobal.iUnits
-                Case 0
-                    udtGlobal.iUnits = 0
+                Case modConstants.unInch
+                    udtGlobal.iUnits = modConstants.unInch
                     udtGlobal.dUnits = 1.0
                     udtGlobal.RoundUnits = 3
                     udtGlobal.sUnits = "in"
                     udtGlobal.sYdUnits = "yds"
                     Me.btnUnits.Caption = "Units: IN"
-                Case 1
-                    udtGlobal.iUnits = 1
+                Case modConstants.unCM
+                    udtGlobal.iUnits = modConstants.unCM
                     udtGlobal.dUnits = 2.54
                     udtGlobal.RoundUnits = 1
                     udtGlobal.sUnits = "cm"
@@ -143,15 +143,15 @@ Public Class frmYardage
     End Sub
 
     Private Sub Units_Click(sender As Object, e As EventArgs) Handles btnUnits.ItemClick
-        If udtGlobal.iUnits = 0 Then
-            udtGlobal.iUnits = 1
+        If udtGlobal.iUnits = modConstants.unInch Then
+            udtGlobal.iUnits = modConstants.unCM
             udtGlobal.dUnits = 2.54
             udtGlobal.RoundUnits = 1
             udtGlobal.sUnits = "cm"
             udtGlobal.sYdUnits = "m"
             btnUnits.Caption = "Units: CM"
         Else
-            udtGlobal.iUnits = 0
+            udtGlobal.iUnits = modConstants.unInch
             udtGlobal.dUnits = 1.0
             udtGlobal.RoundUnits = 3
             udtGlobal.sUnits = "in"
@@ -164,9 +164,9 @@ Public Class frmYardage
         ' RoundUnits.
         Dim sLength As String = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits), 2)) & " " & udtGlobal.sUnits
         Select Case udtGlobal.iUnits
-            Case 0
+            Case modConstants.unInch
                 sYards = CStr(Math.Round((udtLayout.FLength / 36.0), 2)) & " " & udtGlobal.sYdUnits
-            Case 1
+            Case modConstants.unCM
                 sYards = CStr(Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2)) & " " & udtGlobal.sYdUnits
         End Select
         Dim dWidth As Double = Math.Round((udtLayout.FWidth * udtGlobal.dUnits), 2)

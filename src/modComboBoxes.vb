@@ -176,7 +176,7 @@ Module modComboBoxes
             cmbPktWidth.Properties.Items.Clear()
 
             Select Case udtGlobal.iUnits
-                Case 0
+                Case modConstants.unInch
                     For i = 2 To 15
                         cmbPktHeight.Properties.Items.Add(i)
                         cmbPktWidth.Properties.Items.Add(i)
@@ -184,7 +184,7 @@ Module modComboBoxes
                     cmbPktHeight.Text = "4"
                     cmbPktWidth.Text = "3"
 
-                Case 1
+                Case modConstants.unCM
                     For i = 5 To 38
                         cmbPktHeight.Properties.Items.Add(i)
                         cmbPktWidth.Properties.Items.Add(i)
@@ -197,7 +197,7 @@ Module modComboBoxes
             udtSetting.SeamAll = 0.5
             cmbSeams.Properties.Items.Clear()
             Select Case udtGlobal.iUnits
-                Case 0
+                Case modConstants.unInch
                     ' The steps are exact binary fractions, so the loop reaches 1.25 and yields 11
                     ' items: 0, 0.125 … 1.25.
                     For i = 0 To 1.25 Step 0.125
@@ -205,7 +205,7 @@ Module modComboBoxes
                     Next i
                     cmbSeams.Text = udtSetting.SeamAll.ToString
 
-                Case 1
+                Case modConstants.unCM
 
                     ' Zero is added as a number while the other entries are strings.
                     cmbSeams.Properties.Items.Add(0)

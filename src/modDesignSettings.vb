@@ -57,9 +57,9 @@ Module modDesignSettings
             sBodyText = sBodyText + "<td>" & vbNewLine
             ' Only 0 and 1 are mapped. Any other value leaves the Units cell empty.
             Select Case udtGlobal.iUnits
-                Case 0
+                Case modConstants.unInch
                     sBodyText = sBodyText + "<div class=""textData"">Inches</div>" & vbNewLine
-                Case 1
+                Case modConstants.unCM
                     sBodyText = sBodyText + "<div class=""textData"">Centimeters</div>" & vbNewLine
             End Select
             sBodyText = sBodyText + "</td>" & vbNewLine

@@ -20,7 +20,7 @@ Module modErrorCodes
         errorMessage &= "Update: " & udtGlobal.LastUpdate & vbNewLine
         errorMessage = errorMessage & gsWinVer & vbNewLine
         errorMessage &= "Current Culture: " & gsCurrCulture & vbNewLine
-        If udtGlobal.iUnits = 1 And gbCommaSep Then errorMessage &= "Units: " & udtGlobal.sUnits & " Decimal Setting: Comma" & vbNewLine
+        If udtGlobal.iUnits = modConstants.unCM And gbCommaSep Then errorMessage &= "Units: " & udtGlobal.sUnits & " Decimal Setting: Comma" & vbNewLine
         errorMessage = errorMessage & "Location: " & gsSystemPath & vbNewLine
         errorMessage &= "Date: " & DateString & " Time: " & TimeString & vbNewLine & vbNewLine
         errorMessage = errorMessage & "Error " & Err.Number & ": " & routineName & vbNewLine
@@ -55,7 +55,7 @@ Module modErrorCodes
         errorMessage = errorMessage & gsWinVer & vbNewLine
         errorMessage = errorMessage & "Location: " & gsSystemPath & vbNewLine
         errorMessage = errorMessage & "Current Culture: " & gsCurrCulture & vbNewLine
-        If udtGlobal.iUnits = 1 And gbCommaSep = True Then errorMessage &= "Decimal Setting: Comma" & vbNewLine
+        If udtGlobal.iUnits = modConstants.unCM And gbCommaSep = True Then errorMessage &= "Decimal Setting: Comma" & vbNewLine
         errorMessage = errorMessage & "Date: " & DateString & " Time: " & TimeString & vbNewLine & vbNewLine
         errorMessage = errorMessage & "ND Error " & Err.Number & ": " & routineName & vbNewLine
         errorMessage = errorMessage & "Error: " & theError.Message & vbNewLine

@@ -1052,7 +1052,7 @@ ErrHandler:
         ' dUnits 2.54 reads 25.4 followed by sUnitsAbr.
         If Not gbReleaseMode Then
             sTemp = Math.Round(dTotLength, 3).ToString & " in"
-            If udtGlobal.iUnits = 1 Then sTemp = sTemp & " " & Math.Round(dTotLength * udtGlobal.dUnits, 3).ToString & " " & udtGlobal.sUnitsAbr
+            If udtGlobal.iUnits = modConstants.unCM Then sTemp = sTemp & " " & Math.Round(dTotLength * udtGlobal.dUnits, 3).ToString & " " & udtGlobal.sUnitsAbr
         Else
             sTemp = Math.Round(dTotLength * udtGlobal.dUnits, 3).ToString & " " & udtGlobal.sUnitsAbr
         End If

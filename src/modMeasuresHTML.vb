@@ -66,9 +66,9 @@ Module modMeasuresHTML
         ' Only 0 and 1 are handled; any other value leaves the units cell empty while the row
         ' still closes.
         Select Case udtGlobal.iUnits
-            Case 0      'inches
+            Case modConstants.unInch      'inches
                 sBodyText += "<div class=" & Chr(34) & "textData" & Chr(34) & ">Inches</div>" & vbNewLine
-            Case 1      'centimeters
+            Case modConstants.unCM      'centimeters
                 sBodyText += "<div class=" & Chr(34) & "textData" & Chr(34) & ">Centimeters</div>" & vbNewLine
         End Select
         sBodyText += "</td>" & vbNewLine

@@ -64,14 +64,14 @@ Module modPrintHTML
             ' iUnits 0 selects Letter with margins in inches, and 1 selects A4 with margins in
             ' millimetres. Any other value leaves the page style unchanged.
             Select Case udtGlobal.iUnits
-                Case 0
+                Case modConstants.unInch
                     rtfEdit.Document.Unit = DevExpress.Office.DocumentUnit.Inch
                     rtfEdit.Document.Sections(0).Page.PaperKind = DXPaperKind.Letter
                     rtfEdit.Document.Sections(0).Margins.Left = dLeftMgn
                     rtfEdit.Document.Sections(0).Margins.Right = dRightMgn
                     rtfEdit.Document.Sections(0).Margins.Top = dTopMgn
                     rtfEdit.Document.Sections(0).Margins.Bottom = dBottomMgn
-                Case 1
+                Case modConstants.unCM
                     ' The metric margins roughly match the inch ones: 13 mm is about 0.51 in and
                     ' 19 mm is about 0.75 in.
                     dLeftMgn = 13

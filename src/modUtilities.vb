@@ -216,11 +216,11 @@ Module modUtilities
                 ' Only 0 and 1 toggle. iUnits 1 pairs with factor 2.54 and 0 with 1.0. Any other
                 ' value leaves both unchanged.
                 Select Case udtGlobal.iUnits
-                    Case 0
-                        udtGlobal.iUnits = 1
+                    Case modConstants.unInch
+                        udtGlobal.iUnits = modConstants.unCM
                         udtGlobal.dUnits = 2.54
-                    Case 1
-                        udtGlobal.iUnits = 0
+                    Case modConstants.unCM
+                        udtGlobal.iUnits = modConstants.unInch
                         udtGlobal.dUnits = 1.0
                 End Select
                 FillComboBoxes()

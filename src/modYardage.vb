@@ -334,10 +334,10 @@ Module modYardage
             udtLayout.FLength = Math.Round(udtLayout.MaxX, 2)
             str = Math.Round((udtLayout.FLength * udtGlobal.dUnits), 2) & " " & udtGlobal.sUnits
 
-            If udtGlobal.iUnits = 0 Then
+            If udtGlobal.iUnits = modConstants.unInch Then
                 ' Inches to yards: for example, 72 / 36 = 2 yards.
                 s1 = Math.Round((udtLayout.FLength / 36.0#), 2) & " " & udtGlobal.sYdUnits
-            ElseIf udtGlobal.iUnits = 1 Then
+            ElseIf udtGlobal.iUnits = modConstants.unCM Then
                 ' Metric: the length is multiplied by dUnits and then divided by 100.
                 s1 = Math.Round((udtLayout.FLength * udtGlobal.dUnits * 0.01), 2) & " " & udtGlobal.sYdUnits
             End If
@@ -388,7 +388,7 @@ Module modYardage
             frmYardage.CAD1.SetTextHeight(-1, 1.0#)
 
             Select Case udtGlobal.iUnits
-                Case 0 'Inches
+                Case modConstants.unInch 'Inches
                     sMsg = "Fabric Length: "
                     TextString = sMsg & Math.Round(udtLayout.FLength, 2) & " " & udtGlobal.sUnits
 
@@ -396,7 +396,7 @@ Module modYardage
                     TempLength = udtLayout.FLength / 36.0#
                     TextString = TextString & "    " & sMsg & Math.Round(TempLength, 2) & " " & udtGlobal.sYdUnits
 
-                Case 1 'Meters
+                Case modConstants.unCM 'Meters
                     sMsg = "Fabric Length: "
                     TempLength = udtLayout.FLength * udtGlobal.dUnits
                     TextString = sMsg & Math.Round(TempLength, 2) & " " & udtGlobal.sUnits
