@@ -45,8 +45,7 @@ Public Class frmSettings
             End If
 
             If udtText.TextHeight <> 0 Then
-                cboHeight.Text = udtText.TextHeight.ToString
-                cboHeight.Text = CDbl(udtText.TextHeight * udtGlobal.dUnits).ToString
+                cboHeight.Text = (udtText.TextHeight * udtGlobal.dUnits).ToString
             Else
                 ' Zero height means unset: the box shows .2 for inches or .5 for centimeters, and
                 ' .2 is stored in either case.
@@ -92,8 +91,7 @@ Public Class frmSettings
             End If
 
             If udtText.TextHeight <> 0 Then
-                cboHeight.Text = udtText.TextHeight.ToString
-                cboHeight.Text = CDbl(udtText.TextHeight * udtGlobal.dUnits).ToString
+                cboHeight.Text = (udtText.TextHeight * udtGlobal.dUnits).ToString
             Else
                 Select Case udtGlobal.iUnits
                     Case modConstants.unInch

@@ -312,10 +312,8 @@ Module modYCFileTools
         giUndoLevel = 0
 
         'Tell the user about the file
-        If bReturnVal Then
-            sMsg = sFileName & " has been saved to Layouts folder."
-            iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
-        End If
+        sMsg = sFileName & " has been saved to Layouts folder."
+        iResponse = CustomBox(sMsg, modConstants.MsgBoxOk)
 
         'Kill all previous save undo files
         KillTempFiles()

@@ -306,7 +306,7 @@ Public Class DraftingTests
             Dim radii As New List(Of Double)
             Dim bFound = d.CAD1.First(h)
             Do While bFound
-                If d.CAD1.GetLayer(h) = 104 AndAlso d.CAD1.GetKind(h) = 3 Then
+                If d.CAD1.GetLayer(h) = 104 AndAlso d.CAD1.GetKind(h) = modConstants.objCircles Then
                     d.CAD1.GetEntityExtents(h, x0, y0, x1, y1)
                     Assert.Equal(0.0, (x0 + x1) / 2, 6)
                     Assert.Equal(0.0, (y0 + y1) / 2, 6)
