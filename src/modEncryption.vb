@@ -11,7 +11,8 @@ Module modEncryption
         ' Note: The Key MUST be same for both encryption and decryption. It can be either hard coded, or
         ' it can passed from one function to another.  It can be derived from a password.
 
-        ' Note: The intialization vector (IV) does not have to be secret, but it must be the same for decryption.
+        ' Note: The intialization vector (IV) does not have to be secret, but it must be the same for decryption,
+        ' so it is stored in front of the encrypted string.
 
         Dim btIV() As Byte
         Dim bytValue() As Byte
@@ -23,10 +24,13 @@ Module modEncryption
         Dim csEncrypt As CryptoStream
         Dim rijAlg As RijndaelManaged
 
-        btIV = New Byte() {&H79, &HF1, &HA, 1, &H84, &H4A, &HB, &H27, &HFF, &H5B, &H2D, &H4E, &HE, &HD3, &H16, &H3E}
+        btIV = New Byte(15) {}
+        RandomNumberGenerator.Create().GetBytes(btIV)
 
 
         msEncrypt = New MemoryStream
+        ' A new IV for each string, written ahead of the encrypted bytes.
+        msEncrypt.Write(btIV, 0, btIV.Length)
 
 
         'Convert the string into byte array
@@ -89,10 +93,8 @@ Module modEncryption
         ' The IV is used to increase the strength of the encryption.  If you do not specify an Initialization Vector,
         ' a random IV is automatically created for you.
 
-        '   The Key must be the same as the one used to encrypt an IV must be the same one
-        '       used to encrypt as well.
-
-        ' NOTE IN THIS EXAMPLE, THE IV WAS ASSUMED TO BE A CONSTANT.  THIS IS NOT SECURE!!!!
+        '   The Key must be the same as the one used to encrypt. The IV used to encrypt is read
+        '       from the first 16 bytes.
 
         Dim btIV() As Byte
         Dim bytEncrypted() As Byte
@@ -121,7 +123,8 @@ Module modEncryption
             vstrDecryptionKey = vstrDecryptionKey & StrDup(intRemaining, "X")
         End If
         bytKey = System.Text.Encoding.ASCII.GetBytes(vstrDecryptionKey.ToCharArray)
-        btIV = New Byte() {&H79, &HF1, &HA, 1, &H84, &H4A, &HB, &H27, &HFF, &H5B, &H2D, &H4E, &HE, &HD3, &H16, &H3E}
+        btIV = New Byte(15) {}
+        Array.Copy(bytEncrypted, btIV, btIV.Length)
 
         ' Create the byte array to hold the decrypted data.
         ReDim bytTmp(bytEncrypted.Length)
@@ -130,7 +133,7 @@ Module modEncryption
         rijAlg = New System.Security.Cryptography.RijndaelManaged
 
         ' Create the stream.
-        msDecrypt = New System.IO.MemoryStream(bytEncrypted)
+        msDecrypt = New System.IO.MemoryStream(bytEncrypted, btIV.Length, bytEncrypted.Length - btIV.Length)
 
         Try
 
