@@ -7,7 +7,7 @@ Module modVersion
     Friend Function CheckForUpdate() As Boolean
 
         Dim updateLink As String = GetUpdateLink()
-        Dim iThisVer As Integer = 0
+        Dim vThisVer As Version = Nothing
         Dim sFileName As String = gsSystemPath & "/version.txt"
 
         Try
@@ -34,11 +34,11 @@ Module modVersion
             myFileStream.Close()
 
             Dim objReader As New StreamReader(sFileName)
-            Dim iLatestversion As Integer = CInt(objReader.ReadToEnd.Replace(".", "").Substring(0, 4))
+            Dim vLatestVersion As New Version(objReader.ReadToEnd.Trim)
             objReader.Close()
 
-            iThisVer = CInt(Application.ProductVersion.Replace(".", ""))
-            If iLatestversion > iThisVer Then
+            vThisVer = New Version(Application.ProductVersion)
+            If vLatestVersion > vThisVer Then
 
                 Return True
 

@@ -283,7 +283,9 @@ Public Class SettingsHelpTests
                 Assert.False(CheckForUpdate())
                 srv.Version = "0.9.9.9"
                 Assert.False(CheckForUpdate())
-                ' A shorter file replaces the last one whole: "1.0.0" has too few digits to compare.
+                srv.Version = "10.0.0.0"
+                Assert.True(CheckForUpdate())
+                ' A shorter file replaces the last one whole: "1.0.0" is older than 1.0.0.0.
                 srv.Version = "1.0.0.9"
                 Assert.True(CheckForUpdate())
                 srv.Version = "1.0.0"
