@@ -16,7 +16,8 @@ Module modMeasuresDB
             cmbFLegCir.Text = CInt(udtMeas.FLegCir * udtGlobal.dUnits).ToString
             cmbBLegCir.Text = CInt(udtMeas.BLegCir * udtGlobal.dUnits).ToString
             cmbLegSpan.Text = CInt(udtMeas.LegSpan * udtGlobal.dUnits).ToString
-            txtWeight.Text = CInt(udtMeas.Weight * udtGlobal.dUnits).ToString
+            ' Weight is not a length, so it shows as stored in either unit.
+            txtWeight.Text = udtMeas.Weight.ToString
 
             If udtMeas.Gender = 0 Then
                 frmMeasure.optGender0.Checked = True
@@ -43,7 +44,7 @@ Module modMeasuresDB
             udtMeas.FLegCir = CInt(cmbFLegCir.Text) / udtGlobal.dUnits
             udtMeas.BLegCir = CInt(cmbBLegCir.Text) / udtGlobal.dUnits
             udtMeas.LegSpan = CInt(cmbLegSpan.Text) / udtGlobal.dUnits
-            udtMeas.Weight = CInt(txtWeight.Text) / udtGlobal.dUnits
+            udtMeas.Weight = CInt(txtWeight.Text)
             udtMeas.Notes = txtNotes.Text
             udtMeas.DateEntered = txtDate.Text
         Catch ex As Exception

@@ -139,7 +139,7 @@ Module modMeasuresHTML
         sBodyText += "<div class=" & Chr(34) & "textLabel" & Chr(34) & ">Weight:</div>" & vbNewLine
         sBodyText += "</td>" & vbNewLine
         sBodyText += "<td>" & vbNewLine
-        sBodyText += "<div class=" & Chr(34) & "textData" & Chr(34) & ">" & CInt(udtMeas.Weight * udtGlobal.dUnits) & "</div>" & vbNewLine
+        sBodyText += "<div class=" & Chr(34) & "textData" & Chr(34) & ">" & udtMeas.Weight & "</div>" & vbNewLine
         sBodyText += "</td>" & vbNewLine
         sBodyText += "</tr>" & vbNewLine
 

@@ -199,14 +199,21 @@ Public Class ChartTests
             EnterChart(frm, "Inchy", 12, "")
             ClickBar(frm, "Save")
             udtGlobal.iUnits = 1
+            udtGlobal.dUnits = 2.54
             EnterChart(frm, "Metric", 30, "")
             ClickBar(frm, "Save")
             Assert.Equal({"Metric", "Sample_Chart"}, Listed(frm))
+            ' Weight is no length: it comes back and prints as typed, not through centimetres.
+            OpenFromList(frm, "Metric")
+            Assert.Equal("14", frm.txtWeight.Text)
+            PrintMeasurementsHTML()
+            Assert.Contains(">14</div>", File.ReadAllText(gsMeasChartHTML))
 
             udtGlobal.iUnits = 0
             LoadChartListBox()
             Assert.Equal({"Inchy", "Sample_Chart"}, Listed(frm))
         Finally
+            udtGlobal.dUnits = 1
             For Each sName In {"Inchy", "Metric"}
                 udtMeas.PetName = sName
                 DeleteMeasurementRecord()
